@@ -1,0 +1,753 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class vientontc04D_907
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(vientontc04D_907))
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.C1ThemeController1 = New C1.Win.C1Themes.C1ThemeController()
+        Me.C1StatusBar1 = New C1.Win.C1Ribbon.C1StatusBar()
+        Me.btncalc_907 = New C1.Win.C1Ribbon.RibbonButton()
+        Me.RibbonButton1 = New C1.Win.C1Ribbon.RibbonButton()
+        Me.RibbonLabel1 = New C1.Win.C1Ribbon.RibbonLabel()
+        Me.barra_907 = New C1.Win.C1Ribbon.RibbonProgressBar()
+        Me.RibbonLabel2 = New C1.Win.C1Ribbon.RibbonLabel()
+        Me.RibbonButton2 = New C1.Win.C1Ribbon.RibbonButton()
+        Me.RibbonButton3 = New C1.Win.C1Ribbon.RibbonButton()
+        Me.tabdatos_907 = New C1.Win.C1Command.C1DockingTab()
+        Me.C1DockingTabPage1 = New C1.Win.C1Command.C1DockingTabPage()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox()
+        Me.txtz_907 = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.btnclt_907 = New System.Windows.Forms.Button()
+        Me.btnedit_907 = New System.Windows.Forms.Button()
+        Me.btndel_907 = New System.Windows.Forms.Button()
+        Me.btnadd_907 = New System.Windows.Forms.Button()
+        Me.grid1_907 = New C1.Win.C1FlexGrid.C1FlexGrid()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.txtamort_907 = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.txtf1_907 = New System.Windows.Forms.TextBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.txth_907 = New System.Windows.Forms.TextBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.txtd_907 = New System.Windows.Forms.TextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.check2_907 = New System.Windows.Forms.CheckBox()
+        Me.txtb_907 = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.check1_907 = New System.Windows.Forms.CheckBox()
+        Me.txtvel_907 = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.comborugosidad_907 = New System.Windows.Forms.ComboBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.comboterreno_907 = New System.Windows.Forms.ComboBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.combozona_907 = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.combogrupo_907 = New System.Windows.Forms.ComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.C1DockingTabPage2 = New C1.Win.C1Command.C1DockingTabPage()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.btnsave_907 = New System.Windows.Forms.Button()
+        Me.btncopy_907 = New System.Windows.Forms.Button()
+        Me.grid2_907 = New C1.Win.C1FlexGrid.C1FlexGrid()
+        Me.chart1_907 = New C1.Win.C1Chart.C1Chart()
+        Me.C1DockingTabPage3 = New C1.Win.C1Command.C1DockingTabPage()
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.txtres_907 = New System.Windows.Forms.RichTextBox()
+        CType(Me.C1ThemeController1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1StatusBar1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.tabdatos_907, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tabdatos_907.SuspendLayout()
+        Me.C1DockingTabPage1.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grid1_907, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox2.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.C1DockingTabPage2.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        CType(Me.grid2_907, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chart1_907, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.C1DockingTabPage3.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Timer1
+        '
+        '
+        'C1ThemeController1
+        '
+        '
+        'C1StatusBar1
+        '
+        Me.C1StatusBar1.AutoSizeElement = C1.Framework.AutoSizeElement.Width
+        Me.C1StatusBar1.LeftPaneItems.Add(Me.btncalc_907)
+        Me.C1StatusBar1.LeftPaneItems.Add(Me.RibbonButton1)
+        Me.C1StatusBar1.LeftPaneItems.Add(Me.RibbonLabel1)
+        Me.C1StatusBar1.LeftPaneItems.Add(Me.barra_907)
+        Me.C1StatusBar1.Location = New System.Drawing.Point(0, 484)
+        Me.C1StatusBar1.Name = "C1StatusBar1"
+        Me.C1StatusBar1.RightPaneItems.Add(Me.RibbonLabel2)
+        Me.C1StatusBar1.RightPaneItems.Add(Me.RibbonButton2)
+        Me.C1StatusBar1.RightPaneItems.Add(Me.RibbonButton3)
+        Me.C1StatusBar1.Size = New System.Drawing.Size(788, 22)
+        Me.C1ThemeController1.SetTheme(Me.C1StatusBar1, "VS2013Light")
+        Me.C1StatusBar1.VisualStyle = C1.Win.C1Ribbon.VisualStyle.Custom
+        '
+        'btncalc_907
+        '
+        Me.btncalc_907.Name = "btncalc_907"
+        Me.btncalc_907.SmallImage = CType(resources.GetObject("btncalc_907.SmallImage"), System.Drawing.Image)
+        '
+        'RibbonButton1
+        '
+        Me.RibbonButton1.Name = "RibbonButton1"
+        Me.RibbonButton1.SmallImage = CType(resources.GetObject("RibbonButton1.SmallImage"), System.Drawing.Image)
+        '
+        'RibbonLabel1
+        '
+        Me.RibbonLabel1.Name = "RibbonLabel1"
+        Me.RibbonLabel1.Text = "Results: Not available"
+        '
+        'barra_907
+        '
+        Me.barra_907.Name = "barra_907"
+        '
+        'RibbonLabel2
+        '
+        Me.RibbonLabel2.Name = "RibbonLabel2"
+        Me.RibbonLabel2.Text = "MKS"
+        '
+        'RibbonButton2
+        '
+        Me.RibbonButton2.Name = "RibbonButton2"
+        Me.RibbonButton2.SmallImage = CType(resources.GetObject("RibbonButton2.SmallImage"), System.Drawing.Image)
+        '
+        'RibbonButton3
+        '
+        Me.RibbonButton3.Name = "RibbonButton3"
+        Me.RibbonButton3.SmallImage = CType(resources.GetObject("RibbonButton3.SmallImage"), System.Drawing.Image)
+        '
+        'tabdatos_907
+        '
+        Me.tabdatos_907.Alignment = System.Windows.Forms.TabAlignment.Left
+        Me.tabdatos_907.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(242, Byte), Integer))
+        Me.tabdatos_907.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.tabdatos_907.Controls.Add(Me.C1DockingTabPage1)
+        Me.tabdatos_907.Controls.Add(Me.C1DockingTabPage2)
+        Me.tabdatos_907.Controls.Add(Me.C1DockingTabPage3)
+        Me.tabdatos_907.HotTrack = True
+        Me.tabdatos_907.Location = New System.Drawing.Point(0, 0)
+        Me.tabdatos_907.Name = "tabdatos_907"
+        Me.tabdatos_907.Size = New System.Drawing.Size(788, 485)
+        Me.tabdatos_907.TabIndex = 1
+        Me.tabdatos_907.TabLayout = C1.Win.C1Command.ButtonLayoutEnum.Stack
+        Me.tabdatos_907.TabSizeMode = C1.Win.C1Command.TabSizeModeEnum.Optimal
+        Me.tabdatos_907.TabsShowFocusCues = False
+        Me.tabdatos_907.TabsSpacing = 2
+        Me.tabdatos_907.TabStyle = C1.Win.C1Command.TabStyleEnum.VS
+        Me.C1ThemeController1.SetTheme(Me.tabdatos_907, "VS2013Light")
+        '
+        'C1DockingTabPage1
+        '
+        Me.C1DockingTabPage1.Controls.Add(Me.GroupBox1)
+        Me.C1DockingTabPage1.Image = CType(resources.GetObject("C1DockingTabPage1.Image"), System.Drawing.Image)
+        Me.C1DockingTabPage1.Location = New System.Drawing.Point(60, 1)
+        Me.C1DockingTabPage1.Name = "C1DockingTabPage1"
+        Me.C1DockingTabPage1.Size = New System.Drawing.Size(727, 483)
+        Me.C1DockingTabPage1.TabIndex = 0
+        Me.C1DockingTabPage1.Text = "Parameters"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.GroupBox3)
+        Me.GroupBox1.Controls.Add(Me.GroupBox2)
+        Me.GroupBox1.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(722, 476)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        Me.C1ThemeController1.SetTheme(Me.GroupBox1, "(default)")
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.PictureBox2)
+        Me.GroupBox3.Controls.Add(Me.txtz_907)
+        Me.GroupBox3.Controls.Add(Me.Label11)
+        Me.GroupBox3.Controls.Add(Me.btnclt_907)
+        Me.GroupBox3.Controls.Add(Me.btnedit_907)
+        Me.GroupBox3.Controls.Add(Me.btndel_907)
+        Me.GroupBox3.Controls.Add(Me.btnadd_907)
+        Me.GroupBox3.Controls.Add(Me.grid1_907)
+        Me.GroupBox3.Location = New System.Drawing.Point(6, 235)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(707, 235)
+        Me.GroupBox3.TabIndex = 1
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox3.Text = "Segments"
+        Me.C1ThemeController1.SetTheme(Me.GroupBox3, "(default)")
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.Image = CType(resources.GetObject("PictureBox2.Image"), System.Drawing.Image)
+        Me.PictureBox2.Location = New System.Drawing.Point(475, 19)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(226, 171)
+        Me.PictureBox2.TabIndex = 24
+        Me.PictureBox2.TabStop = False
+        '
+        'txtz_907
+        '
+        Me.txtz_907.Location = New System.Drawing.Point(277, 19)
+        Me.txtz_907.Name = "txtz_907"
+        Me.txtz_907.Size = New System.Drawing.Size(53, 20)
+        Me.txtz_907.TabIndex = 0
+        Me.C1ThemeController1.SetTheme(Me.txtz_907, "(default)")
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(242, 22)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(29, 13)
+        Me.Label11.TabIndex = 22
+        Me.Label11.Text = "z [m]"
+        Me.C1ThemeController1.SetTheme(Me.Label11, "(default)")
+        '
+        'btnclt_907
+        '
+        Me.btnclt_907.Image = CType(resources.GetObject("btnclt_907.Image"), System.Drawing.Image)
+        Me.btnclt_907.Location = New System.Drawing.Point(179, 100)
+        Me.btnclt_907.Name = "btnclt_907"
+        Me.btnclt_907.Size = New System.Drawing.Size(24, 21)
+        Me.btnclt_907.TabIndex = 4
+        Me.C1ThemeController1.SetTheme(Me.btnclt_907, "(default)")
+        Me.btnclt_907.UseVisualStyleBackColor = True
+        '
+        'btnedit_907
+        '
+        Me.btnedit_907.Image = CType(resources.GetObject("btnedit_907.Image"), System.Drawing.Image)
+        Me.btnedit_907.Location = New System.Drawing.Point(179, 73)
+        Me.btnedit_907.Name = "btnedit_907"
+        Me.btnedit_907.Size = New System.Drawing.Size(24, 21)
+        Me.btnedit_907.TabIndex = 3
+        Me.C1ThemeController1.SetTheme(Me.btnedit_907, "(default)")
+        Me.btnedit_907.UseVisualStyleBackColor = True
+        '
+        'btndel_907
+        '
+        Me.btndel_907.Image = CType(resources.GetObject("btndel_907.Image"), System.Drawing.Image)
+        Me.btndel_907.Location = New System.Drawing.Point(179, 46)
+        Me.btndel_907.Name = "btndel_907"
+        Me.btndel_907.Size = New System.Drawing.Size(24, 21)
+        Me.btndel_907.TabIndex = 2
+        Me.C1ThemeController1.SetTheme(Me.btndel_907, "(default)")
+        Me.btndel_907.UseVisualStyleBackColor = True
+        '
+        'btnadd_907
+        '
+        Me.btnadd_907.Image = CType(resources.GetObject("btnadd_907.Image"), System.Drawing.Image)
+        Me.btnadd_907.Location = New System.Drawing.Point(179, 19)
+        Me.btnadd_907.Name = "btnadd_907"
+        Me.btnadd_907.Size = New System.Drawing.Size(24, 21)
+        Me.btnadd_907.TabIndex = 1
+        Me.C1ThemeController1.SetTheme(Me.btnadd_907, "(default)")
+        Me.btnadd_907.UseVisualStyleBackColor = True
+        '
+        'grid1_907
+        '
+        Me.grid1_907.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
+        Me.grid1_907.AllowEditing = False
+        Me.grid1_907.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.None
+        Me.grid1_907.AllowSorting = C1.Win.C1FlexGrid.AllowSortingEnum.None
+        Me.grid1_907.BackColor = System.Drawing.Color.White
+        Me.grid1_907.ColumnInfo = "2,1,0,0,0,95,Columns:0{Width:34;Style:""TextAlign:CenterCenter;"";StyleFixed:""Tex" & _
+    "tAlign:CenterCenter;"";}" & Global.Microsoft.VisualBasic.ChrW(9) & "1{Style:""TextAlign:CenterCenter;"";StyleFixed:""TextAlign:Center" & _
+    "Center;"";}" & Global.Microsoft.VisualBasic.ChrW(9)
+        Me.grid1_907.ForeColor = System.Drawing.Color.Black
+        Me.grid1_907.Location = New System.Drawing.Point(12, 19)
+        Me.grid1_907.Name = "grid1_907"
+        Me.grid1_907.Rows.Count = 2
+        Me.grid1_907.Rows.DefaultSize = 19
+        Me.grid1_907.ShowThemedHeaders = C1.Win.C1FlexGrid.ShowThemedHeadersEnum.Columns
+        Me.grid1_907.Size = New System.Drawing.Size(161, 200)
+        Me.grid1_907.StyleInfo = resources.GetString("grid1_907.StyleInfo")
+        Me.grid1_907.TabIndex = 5
+        Me.C1ThemeController1.SetTheme(Me.grid1_907, "VS2013Light")
+        Me.grid1_907.Tree.LineColor = System.Drawing.Color.FromArgb(CType(CType(45, Byte), Integer), CType(CType(45, Byte), Integer), CType(CType(45, Byte), Integer))
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.PictureBox1)
+        Me.GroupBox2.Controls.Add(Me.txtamort_907)
+        Me.GroupBox2.Controls.Add(Me.Label10)
+        Me.GroupBox2.Controls.Add(Me.txtf1_907)
+        Me.GroupBox2.Controls.Add(Me.Label9)
+        Me.GroupBox2.Controls.Add(Me.txth_907)
+        Me.GroupBox2.Controls.Add(Me.Label8)
+        Me.GroupBox2.Controls.Add(Me.txtd_907)
+        Me.GroupBox2.Controls.Add(Me.Label7)
+        Me.GroupBox2.Controls.Add(Me.check2_907)
+        Me.GroupBox2.Controls.Add(Me.txtb_907)
+        Me.GroupBox2.Controls.Add(Me.Label6)
+        Me.GroupBox2.Controls.Add(Me.check1_907)
+        Me.GroupBox2.Controls.Add(Me.txtvel_907)
+        Me.GroupBox2.Controls.Add(Me.Label5)
+        Me.GroupBox2.Controls.Add(Me.comborugosidad_907)
+        Me.GroupBox2.Controls.Add(Me.Label4)
+        Me.GroupBox2.Controls.Add(Me.comboterreno_907)
+        Me.GroupBox2.Controls.Add(Me.Label3)
+        Me.GroupBox2.Controls.Add(Me.combozona_907)
+        Me.GroupBox2.Controls.Add(Me.Label2)
+        Me.GroupBox2.Controls.Add(Me.combogrupo_907)
+        Me.GroupBox2.Controls.Add(Me.Label1)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 19)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(707, 210)
+        Me.GroupBox2.TabIndex = 0
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Structure"
+        Me.C1ThemeController1.SetTheme(Me.GroupBox2, "(default)")
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(578, 19)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(123, 145)
+        Me.PictureBox1.TabIndex = 22
+        Me.PictureBox1.TabStop = False
+        '
+        'txtamort_907
+        '
+        Me.txtamort_907.Location = New System.Drawing.Point(277, 143)
+        Me.txtamort_907.Name = "txtamort_907"
+        Me.txtamort_907.Size = New System.Drawing.Size(53, 20)
+        Me.txtamort_907.TabIndex = 11
+        Me.txtamort_907.Text = "0.01"
+        Me.C1ThemeController1.SetTheme(Me.txtamort_907, "(default)")
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(190, 146)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(81, 13)
+        Me.Label10.TabIndex = 20
+        Me.Label10.Text = "Damping ratio ς"
+        Me.C1ThemeController1.SetTheme(Me.Label10, "(default)")
+        '
+        'txtf1_907
+        '
+        Me.txtf1_907.Location = New System.Drawing.Point(277, 112)
+        Me.txtf1_907.Name = "txtf1_907"
+        Me.txtf1_907.Size = New System.Drawing.Size(53, 20)
+        Me.txtf1_907.TabIndex = 10
+        Me.C1ThemeController1.SetTheme(Me.txtf1_907, "(default)")
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(206, 112)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(65, 26)
+        Me.Label9.TabIndex = 18
+        Me.Label9.Text = "Natural freq." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "f1 [Hz]"
+        Me.C1ThemeController1.SetTheme(Me.Label9, "(default)")
+        '
+        'txth_907
+        '
+        Me.txth_907.Location = New System.Drawing.Point(277, 80)
+        Me.txth_907.Name = "txth_907"
+        Me.txth_907.Size = New System.Drawing.Size(53, 20)
+        Me.txth_907.TabIndex = 9
+        Me.C1ThemeController1.SetTheme(Me.txth_907, "(default)")
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(207, 83)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(64, 13)
+        Me.Label8.TabIndex = 16
+        Me.Label8.Text = "Height h [m]"
+        Me.C1ThemeController1.SetTheme(Me.Label8, "(default)")
+        '
+        'txtd_907
+        '
+        Me.txtd_907.Location = New System.Drawing.Point(277, 49)
+        Me.txtd_907.Name = "txtd_907"
+        Me.txtd_907.Size = New System.Drawing.Size(53, 20)
+        Me.txtd_907.TabIndex = 8
+        Me.C1ThemeController1.SetTheme(Me.txtd_907, "(default)")
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(188, 49)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(83, 26)
+        Me.Label7.TabIndex = 14
+        Me.Label7.Text = "Dimen. d [m]" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "(parallel to wind)"
+        Me.C1ThemeController1.SetTheme(Me.Label7, "(default)")
+        '
+        'check2_907
+        '
+        Me.check2_907.AutoSize = True
+        Me.check2_907.Location = New System.Drawing.Point(336, 14)
+        Me.check2_907.Name = "check2_907"
+        Me.check2_907.Size = New System.Drawing.Size(84, 30)
+        Me.check2_907.TabIndex = 6
+        Me.check2_907.Text = "Dynamic" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "amplification"
+        Me.C1ThemeController1.SetTheme(Me.check2_907, "(default)")
+        Me.check2_907.UseVisualStyleBackColor = True
+        '
+        'txtb_907
+        '
+        Me.txtb_907.Location = New System.Drawing.Point(277, 19)
+        Me.txtb_907.Name = "txtb_907"
+        Me.txtb_907.Size = New System.Drawing.Size(53, 20)
+        Me.txtb_907.TabIndex = 7
+        Me.C1ThemeController1.SetTheme(Me.txtb_907, "(default)")
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(190, 19)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(81, 26)
+        Me.Label6.TabIndex = 11
+        Me.Label6.Text = "Dimen. b [m]" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "(normal to wind)"
+        Me.C1ThemeController1.SetTheme(Me.Label6, "(default)")
+        '
+        'check1_907
+        '
+        Me.check1_907.AutoSize = True
+        Me.check1_907.Location = New System.Drawing.Point(167, 149)
+        Me.check1_907.Name = "check1_907"
+        Me.check1_907.Size = New System.Drawing.Size(15, 14)
+        Me.check1_907.TabIndex = 4
+        Me.C1ThemeController1.SetTheme(Me.check1_907, "(default)")
+        Me.check1_907.UseVisualStyleBackColor = True
+        '
+        'txtvel_907
+        '
+        Me.txtvel_907.Location = New System.Drawing.Point(108, 146)
+        Me.txtvel_907.Name = "txtvel_907"
+        Me.txtvel_907.Size = New System.Drawing.Size(53, 20)
+        Me.txtvel_907.TabIndex = 5
+        Me.C1ThemeController1.SetTheme(Me.txtvel_907, "(default)")
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(38, 146)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(64, 26)
+        Me.Label5.TabIndex = 8
+        Me.Label5.Text = "Wind speed" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "VR [km/hr]"
+        Me.C1ThemeController1.SetTheme(Me.Label5, "(default)")
+        '
+        'comborugosidad_907
+        '
+        Me.comborugosidad_907.FormattingEnabled = True
+        Me.comborugosidad_907.Items.AddRange(New Object() {"R1", "R2", "R3", "R4"})
+        Me.comborugosidad_907.Location = New System.Drawing.Point(108, 115)
+        Me.comborugosidad_907.Name = "comborugosidad_907"
+        Me.comborugosidad_907.Size = New System.Drawing.Size(47, 21)
+        Me.comborugosidad_907.TabIndex = 3
+        Me.comborugosidad_907.Text = "R1"
+        Me.C1ThemeController1.SetTheme(Me.comborugosidad_907, "(default)")
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(10, 118)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(92, 13)
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "Terrain roughness"
+        Me.C1ThemeController1.SetTheme(Me.Label4, "(default)")
+        '
+        'comboterreno_907
+        '
+        Me.comboterreno_907.FormattingEnabled = True
+        Me.comboterreno_907.Items.AddRange(New Object() {"T1", "T2", "T3", "T4", "T5"})
+        Me.comboterreno_907.Location = New System.Drawing.Point(108, 83)
+        Me.comboterreno_907.Name = "comboterreno_907"
+        Me.comboterreno_907.Size = New System.Drawing.Size(47, 21)
+        Me.comboterreno_907.TabIndex = 2
+        Me.comboterreno_907.Text = "T1"
+        Me.C1ThemeController1.SetTheme(Me.comboterreno_907, "(default)")
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(39, 86)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(63, 13)
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "Terrain type"
+        Me.C1ThemeController1.SetTheme(Me.Label3, "(default)")
+        '
+        'combozona_907
+        '
+        Me.combozona_907.FormattingEnabled = True
+        Me.combozona_907.Items.AddRange(New Object() {"I", "II"})
+        Me.combozona_907.Location = New System.Drawing.Point(108, 51)
+        Me.combozona_907.Name = "combozona_907"
+        Me.combozona_907.Size = New System.Drawing.Size(47, 21)
+        Me.combozona_907.TabIndex = 1
+        Me.combozona_907.Text = "I"
+        Me.C1ThemeController1.SetTheme(Me.combozona_907, "(default)")
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(70, 54)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(32, 13)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "Zone"
+        Me.C1ThemeController1.SetTheme(Me.Label2, "(default)")
+        '
+        'combogrupo_907
+        '
+        Me.combogrupo_907.FormattingEnabled = True
+        Me.combogrupo_907.Items.AddRange(New Object() {"A", "B", "C"})
+        Me.combogrupo_907.Location = New System.Drawing.Point(108, 19)
+        Me.combogrupo_907.Name = "combogrupo_907"
+        Me.combogrupo_907.Size = New System.Drawing.Size(47, 21)
+        Me.combogrupo_907.TabIndex = 0
+        Me.combogrupo_907.Text = "A"
+        Me.C1ThemeController1.SetTheme(Me.combogrupo_907, "(default)")
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(6, 22)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(96, 13)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Importance (group)"
+        Me.C1ThemeController1.SetTheme(Me.Label1, "(default)")
+        '
+        'C1DockingTabPage2
+        '
+        Me.C1DockingTabPage2.Controls.Add(Me.GroupBox4)
+        Me.C1DockingTabPage2.Image = CType(resources.GetObject("C1DockingTabPage2.Image"), System.Drawing.Image)
+        Me.C1DockingTabPage2.Location = New System.Drawing.Point(60, 1)
+        Me.C1DockingTabPage2.Name = "C1DockingTabPage2"
+        Me.C1DockingTabPage2.Size = New System.Drawing.Size(727, 483)
+        Me.C1DockingTabPage2.TabIndex = 1
+        Me.C1DockingTabPage2.Text = "Profile"
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.btnsave_907)
+        Me.GroupBox4.Controls.Add(Me.btncopy_907)
+        Me.GroupBox4.Controls.Add(Me.grid2_907)
+        Me.GroupBox4.Controls.Add(Me.chart1_907)
+        Me.GroupBox4.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(722, 476)
+        Me.GroupBox4.TabIndex = 0
+        Me.GroupBox4.TabStop = False
+        Me.C1ThemeController1.SetTheme(Me.GroupBox4, "(default)")
+        '
+        'btnsave_907
+        '
+        Me.btnsave_907.Image = CType(resources.GetObject("btnsave_907.Image"), System.Drawing.Image)
+        Me.btnsave_907.Location = New System.Drawing.Point(542, 397)
+        Me.btnsave_907.Name = "btnsave_907"
+        Me.btnsave_907.Size = New System.Drawing.Size(31, 35)
+        Me.btnsave_907.TabIndex = 1
+        Me.C1ThemeController1.SetTheme(Me.btnsave_907, "(default)")
+        Me.btnsave_907.UseVisualStyleBackColor = True
+        '
+        'btncopy_907
+        '
+        Me.btncopy_907.Image = CType(resources.GetObject("btncopy_907.Image"), System.Drawing.Image)
+        Me.btncopy_907.Location = New System.Drawing.Point(505, 397)
+        Me.btncopy_907.Name = "btncopy_907"
+        Me.btncopy_907.Size = New System.Drawing.Size(31, 35)
+        Me.btncopy_907.TabIndex = 0
+        Me.C1ThemeController1.SetTheme(Me.btncopy_907, "(default)")
+        Me.btncopy_907.UseVisualStyleBackColor = True
+        '
+        'grid2_907
+        '
+        Me.grid2_907.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
+        Me.grid2_907.AllowEditing = False
+        Me.grid2_907.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.None
+        Me.grid2_907.AllowSorting = C1.Win.C1FlexGrid.AllowSortingEnum.None
+        Me.grid2_907.BackColor = System.Drawing.Color.White
+        Me.grid2_907.ColumnInfo = "2,1,0,0,0,95,Columns:0{Width:80;Style:""TextAlign:CenterCenter;"";StyleFixed:""Tex" & _
+    "tAlign:CenterCenter;"";}" & Global.Microsoft.VisualBasic.ChrW(9) & "1{Style:""TextAlign:CenterCenter;"";StyleFixed:""TextAlign:Center" & _
+    "Center;"";}" & Global.Microsoft.VisualBasic.ChrW(9)
+        Me.grid2_907.ForeColor = System.Drawing.Color.Black
+        Me.grid2_907.Location = New System.Drawing.Point(505, 19)
+        Me.grid2_907.Name = "grid2_907"
+        Me.grid2_907.Rows.Count = 2
+        Me.grid2_907.Rows.DefaultSize = 19
+        Me.grid2_907.ShowThemedHeaders = C1.Win.C1FlexGrid.ShowThemedHeadersEnum.Columns
+        Me.grid2_907.Size = New System.Drawing.Size(208, 372)
+        Me.grid2_907.StyleInfo = resources.GetString("grid2_907.StyleInfo")
+        Me.grid2_907.TabIndex = 1
+        Me.C1ThemeController1.SetTheme(Me.grid2_907, "VS2013Light")
+        Me.grid2_907.Tree.LineColor = System.Drawing.Color.FromArgb(CType(CType(45, Byte), Integer), CType(CType(45, Byte), Integer), CType(CType(45, Byte), Integer))
+        '
+        'chart1_907
+        '
+        Me.chart1_907.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(242, Byte), Integer))
+        Me.chart1_907.Location = New System.Drawing.Point(6, 19)
+        Me.chart1_907.Name = "chart1_907"
+        Me.chart1_907.PropBag = resources.GetString("chart1_907.PropBag")
+        Me.chart1_907.Size = New System.Drawing.Size(451, 451)
+        Me.chart1_907.TabIndex = 0
+        Me.C1ThemeController1.SetTheme(Me.chart1_907, "(default)")
+        '
+        'C1DockingTabPage3
+        '
+        Me.C1DockingTabPage3.Controls.Add(Me.GroupBox5)
+        Me.C1DockingTabPage3.Image = CType(resources.GetObject("C1DockingTabPage3.Image"), System.Drawing.Image)
+        Me.C1DockingTabPage3.Location = New System.Drawing.Point(60, 1)
+        Me.C1DockingTabPage3.Name = "C1DockingTabPage3"
+        Me.C1DockingTabPage3.Size = New System.Drawing.Size(727, 483)
+        Me.C1DockingTabPage3.TabIndex = 2
+        Me.C1DockingTabPage3.Text = "Note"
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Controls.Add(Me.txtres_907)
+        Me.GroupBox5.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(722, 476)
+        Me.GroupBox5.TabIndex = 0
+        Me.GroupBox5.TabStop = False
+        Me.C1ThemeController1.SetTheme(Me.GroupBox5, "(default)")
+        '
+        'txtres_907
+        '
+        Me.txtres_907.Location = New System.Drawing.Point(15, 19)
+        Me.txtres_907.Name = "txtres_907"
+        Me.txtres_907.Size = New System.Drawing.Size(388, 341)
+        Me.txtres_907.TabIndex = 0
+        Me.txtres_907.Text = ""
+        '
+        'vientontc04D_907
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(788, 506)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.tabdatos_907)
+        Me.Controls.Add(Me.C1StatusBar1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "vientontc04D_907"
+        Me.Text = "Vientontc04 D"
+        CType(Me.C1ThemeController1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1StatusBar1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.tabdatos_907, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tabdatos_907.ResumeLayout(False)
+        Me.C1DockingTabPage1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grid1_907, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.C1DockingTabPage2.ResumeLayout(False)
+        Me.GroupBox4.ResumeLayout(False)
+        CType(Me.grid2_907, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chart1_907, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.C1DockingTabPage3.ResumeLayout(False)
+        Me.GroupBox5.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents C1ThemeController1 As C1.Win.C1Themes.C1ThemeController
+    Friend WithEvents C1StatusBar1 As C1.Win.C1Ribbon.C1StatusBar
+    Friend WithEvents tabdatos_907 As C1.Win.C1Command.C1DockingTab
+    Friend WithEvents C1DockingTabPage1 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents C1DockingTabPage2 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents C1DockingTabPage3 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents btncalc_907 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents RibbonButton1 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents RibbonLabel1 As C1.Win.C1Ribbon.RibbonLabel
+    Friend WithEvents barra_907 As C1.Win.C1Ribbon.RibbonProgressBar
+    Friend WithEvents RibbonLabel2 As C1.Win.C1Ribbon.RibbonLabel
+    Friend WithEvents RibbonButton2 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents RibbonButton3 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents combogrupo_907 As System.Windows.Forms.ComboBox
+    Friend WithEvents combozona_907 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents comboterreno_907 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents comborugosidad_907 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtvel_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents check1_907 As System.Windows.Forms.CheckBox
+    Friend WithEvents txtb_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents check2_907 As System.Windows.Forms.CheckBox
+    Friend WithEvents txtd_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txth_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtf1_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtamort_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents grid1_907 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents btnadd_907 As System.Windows.Forms.Button
+    Friend WithEvents btnclt_907 As System.Windows.Forms.Button
+    Friend WithEvents btnedit_907 As System.Windows.Forms.Button
+    Friend WithEvents btndel_907 As System.Windows.Forms.Button
+    Friend WithEvents txtz_907 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents chart1_907 As C1.Win.C1Chart.C1Chart
+    Friend WithEvents grid2_907 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents btncopy_907 As System.Windows.Forms.Button
+    Friend WithEvents btnsave_907 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtres_907 As System.Windows.Forms.RichTextBox
+End Class
