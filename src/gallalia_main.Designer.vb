@@ -22,6 +22,15 @@ Partial Class gallalia_main
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.menuSeismic = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuWind = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu901 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu905 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu906 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu908 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu902 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu904 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu907 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menu909 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuTheme = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuUnits = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuMKS = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuUS = New System.Windows.Forms.ToolStripMenuItem()
@@ -31,7 +40,7 @@ Partial Class gallalia_main
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuSeismic, Me.menuWind, Me.menuUnits})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuSeismic, Me.menuWind, Me.menuUnits, Me.menuTheme})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(800, 24)
@@ -39,11 +48,13 @@ Partial Class gallalia_main
         '
         'menuSeismic
         '
+        Me.menuSeismic.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menu901, Me.menu905, Me.menu906, Me.menu908})
         Me.menuSeismic.Name = "menuSeismic"
         Me.menuSeismic.Text = "Seismic spectra"
         '
         'menuWind
         '
+        Me.menuWind.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menu902, Me.menu904, Me.menu907, Me.menu909})
         Me.menuWind.Name = "menuWind"
         Me.menuWind.Text = "Wind pressure"
         '
@@ -52,6 +63,51 @@ Partial Class gallalia_main
         Me.menuUnits.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuMKS, Me.menuUS, Me.menuSI})
         Me.menuUnits.Name = "menuUnits"
         Me.menuUnits.Text = "Units"
+        '
+        'menu901
+        '
+        Me.menu901.Name = "menu901"
+        Me.menu901.Text = "CFE 1993"
+        '
+        'menu905
+        '
+        Me.menu905.Name = "menu905"
+        Me.menu905.Text = "CFE 2015"
+        '
+        'menu906
+        '
+        Me.menu906.Name = "menu906"
+        Me.menu906.Text = "NTC 2004"
+        '
+        'menu908
+        '
+        Me.menu908.Name = "menu908"
+        Me.menu908.Text = "NTC 2017"
+        '
+        'menu902
+        '
+        Me.menu902.Name = "menu902"
+        Me.menu902.Text = "CFE 1993"
+        '
+        'menu904
+        '
+        Me.menu904.Name = "menu904"
+        Me.menu904.Text = "CFE 2008"
+        '
+        'menu907
+        '
+        Me.menu907.Name = "menu907"
+        Me.menu907.Text = "NTC 2004"
+        '
+        'menu909
+        '
+        Me.menu909.Name = "menu909"
+        Me.menu909.Text = "NTC 2017"
+        '
+        'menuTheme
+        '
+        Me.menuTheme.Name = "menuTheme"
+        Me.menuTheme.Text = "Theme"
         '
         'menuMKS
         '
@@ -92,4 +148,13 @@ Partial Class gallalia_main
     Friend WithEvents menuMKS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents menuUS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents menuSI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu901 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu905 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu906 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu908 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu902 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu904 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu907 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menu909 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuTheme As System.Windows.Forms.ToolStripMenuItem
 End Class
