@@ -142,14 +142,14 @@ Public Class espectroscfe15D_905
         grid1_905(1, 0) = ""
         grid1_905(1, 1) = ""
 
-        ' Selects "Design" so the combo matches the table, which is filled from the design lists
-        ' below.
-        comboespectro_905.SelectedIndex = 1
-
         vectelast_905.Clear()
         vecaelast_905.Clear()
         vectdiseno_905.Clear()
         vecadiseno_905.Clear()
+
+        ' Selects "Design" so the combo matches the table, which is filled from the design lists
+        ' below.
+        comboespectro_905.SelectedIndex = 1
 
         RibbonButton1.SmallImage = My.Resources.Resource1.results_white
         RibbonLabel1.Text = "Results: Not available"
@@ -1207,11 +1207,11 @@ jump:
         nombre = ""
         vnombre = ""
 
-        ' Walks back from just before the last four characters up to the last backslash, which
+        ' Walks back from just before the last four characters up to the last directory separator, which
         ' assumes a dot plus three-letter extension. "C:\data\sp1.spe" yields "sp1" after the
         ' reversal below.
         For i = 1 To Len(pathgrabar)
-            If Mid(pathgrabar, Len(pathgrabar) - (i + 3), 1) = "\" Then
+            If Mid(pathgrabar, Len(pathgrabar) - (i + 3), 1) = System.IO.Path.DirectorySeparatorChar Then
                 Exit For
             End If
             nombre = nombre + Mid(pathgrabar, Len(pathgrabar) - (i + 3), 1)

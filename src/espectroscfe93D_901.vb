@@ -835,9 +835,9 @@ mensaje_901:
 
         For contador_900 = 1 To Len(direc_901)
             ' Walks backward from four characters before the end, which skips a three-letter
-            ' extension and its dot. It collects characters until the first backslash. The name
+            ' extension and its dot. It collects characters until the first directory separator. The name
             ' comes out reversed and the next loop flips it, so "C:\data\zonaB.spe" gives "zonaB".
-            If Mid(direc_901, Len(direc_901) - (contador_900 + 3), 1) = "\" Then
+            If Mid(direc_901, Len(direc_901) - (contador_900 + 3), 1) = System.IO.Path.DirectorySeparatorChar Then
                 Exit For
             Else
                 nombre_900 = nombre_900 + Mid(direc_901, Len(direc_901) - (contador_900 + 3), 1)

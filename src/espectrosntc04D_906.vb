@@ -711,10 +711,10 @@ err:
         filename = ""
         filename0 = ""
         ' Walks backwards from the character before the last four, which assumes a four-character
-        ' extension such as ".spe", and stops at the last backslash. The reversed name is then
+        ' extension such as ".spe", and stops at the last directory separator. The reversed name is then
         ' reversed back, so "C:\data\run1.spe" gives "run1".
         For i = 1 To Len(filenameabs)
-            If Mid(filenameabs, Len(filenameabs) - (i + 3), 1) = "\" Then
+            If Mid(filenameabs, Len(filenameabs) - (i + 3), 1) = System.IO.Path.DirectorySeparatorChar Then
                 Exit For
             End If
             filename = filename + (Mid(filenameabs, Len(filenameabs) - (i + 3), 1))

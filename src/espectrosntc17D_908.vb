@@ -87,15 +87,15 @@ Public Class espectrosntc17D_908
         grid1_908.Rows.Count = 2
         grid1_908(1, 0) = ""
         grid1_908(1, 1) = ""
-        ' The grid loop below lists the design spectrum, so the selector is set to Design to match
-        ' it.
-        comboespectro_908.SelectedIndex = 1
         ' Clearing here means a failed check below leaves the vectors and chart empty and the
         ' status at Not available, rather than showing old results.
         vectelast_908.Clear()
         vecaelast_908.Clear()
         vectdiseno_908.Clear()
         vecadiseno_908.Clear()
+        ' The grid loop below lists the design spectrum, so the selector is set to Design to match
+        ' it.
+        comboespectro_908.SelectedIndex = 1
         RibbonButton1.SmallImage = My.Resources.Resource1.results_white
         RibbonLabel1.Text = "Results: Not available"
 
@@ -785,9 +785,9 @@ er_908:
 
         ' Walks backward from the fourth-to-last character, so the last four characters (the dot
         ' and the extension, as in ".spe") are skipped. It collects characters until the last
-        ' backslash: for "C:\data\sismo.spe" it gathers "omsis".
+        ' directory separator: for "C:\data\sismo.spe" it gathers "omsis".
         For i_908 = 1 To Len(direc)
-            If Mid(direc, Len(direc) - (i_908 + 3), 1) = "\" Then
+            If Mid(direc, Len(direc) - (i_908 + 3), 1) = System.IO.Path.DirectorySeparatorChar Then
                 Exit For
             Else
             End If
