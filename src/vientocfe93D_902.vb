@@ -1190,7 +1190,7 @@ L0:
 
     Private Sub RibbonButton3_Click(sender As System.Object, e As System.EventArgs) Handles RibbonButton3.Click
         ' Copies the whole note to the clipboard, not just the current selection.
-        txtres_902.SelectAll()
+        txtres_902.Select(0, txtres_902.TextLength)
         txtres_902.Copy()
     End Sub
 End Class

@@ -1340,7 +1340,7 @@ errorhandler:
     Private Sub RibbonButton3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton3.Click
 
         ' Copies the whole calculation note to the clipboard.
-        txtres_907.SelectAll()
+        txtres_907.Select(0, txtres_907.TextLength)
         txtres_907.Copy()
 
     End Sub
