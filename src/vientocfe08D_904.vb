@@ -1296,8 +1296,7 @@ T8145:
 
     Private Sub RibbonButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton3.Click
         ' Copies the whole calculation note, including the results, to the clipboard.
-        Me.txtres_904.SelectAll()
-        Me.txtres_904.Copy()
+        Clipboard.SetText(Me.txtres_904.Text)
     End Sub
 
 End Class

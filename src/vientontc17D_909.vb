@@ -1471,8 +1471,7 @@ errorarchivos:
 
     Private Sub RibbonButton3_Click(sender As System.Object, e As System.EventArgs) Handles RibbonButton3.Click
         ' Copies the whole calculation note.
-        Me.txtres_909.SelectAll()
-        Me.txtres_909.Copy()
+        Clipboard.SetText(Me.txtres_909.Text)
     End Sub
 
 End Class
