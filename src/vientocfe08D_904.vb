@@ -1296,7 +1296,8 @@ T8145:
 
     Private Sub RibbonButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton3.Click
         ' Copies the whole calculation note, including the results, to the clipboard.
-        Clipboard.SetText(Me.txtres_904.Text)
+        Me.txtres_904.Select(0, Me.txtres_904.TextLength)
+        Me.txtres_904.Copy()
     End Sub
 
 End Class

@@ -1471,7 +1471,8 @@ errorarchivos:
 
     Private Sub RibbonButton3_Click(sender As System.Object, e As System.EventArgs) Handles RibbonButton3.Click
         ' Copies the whole calculation note.
-        Clipboard.SetText(Me.txtres_909.Text)
+        Me.txtres_909.Select(0, Me.txtres_909.TextLength)
+        Me.txtres_909.Copy()
     End Sub
 
 End Class
