@@ -15,6 +15,18 @@ Public Module Ayuda
         Return DirectCast(main.MdiChildren(main.MdiChildren.Length - 1), T)
     End Function
 
+    ' A click on a grid cell, passed on as the stand-in passes its DataGridView's CellClick.
+    Public Sub Clic(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal r As Integer, ByVal c As Integer)
+        Dim v = CType(g.Controls(0), DataGridView)
+        v.CurrentCell = v.Rows(r - 1).Cells(c)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {New DataGridViewCellEventArgs(c, r - 1)})
+    End Sub
+
+    ' The values a chart series holds.
+    Public Function Puntos(ByVal a As C1.Win.C1Chart.ChartDataArray) As Double()
+        Return CType(a.GetType().GetField("values", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(a), Double())
+    End Function
+
     ' Runs trabajo and answers every modal window it opens: a message box with OK, the save
     ' dialog with archivo and the filter filtro (0-based), or Cancel when archivo is Nothing.
     ' Returns what they showed: "caption|message" for a message box, the title for a dialog.
@@ -57,3 +69,17 @@ Public Module Ayuda
     End Function
 
 End Module
+
+' Test classes that open tools inherit this: each test closes its tool, as one left open after
+' its status bar changed is finalized at the end of the run, where Mono's X11 buffers fail and
+' end the runner.
+Public MustInherit Class ConHerramienta
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each hijo As Form In MyProject.Forms.gallalia_main.MdiChildren
+            hijo.Close()
+        Next
+    End Sub
+
+End Class

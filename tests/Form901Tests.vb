@@ -1,16 +1,7 @@
 ' CFE 1993 spectrum (901): each job through the form as the main window opens it.
 ' Expected values worked out from the CFE 1993 table in Parametros_cfe93 and Espectro_tipo_1.
 Public Class Form901Tests
-    Implements IDisposable
-
-    ' A tool left open after its status bar changed is finalized at the end of the run, where
-    ' Mono's X11 back buffers fail and end the runner; so each test closes it as a user would.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each hijo As Form In MyProject.Forms.gallalia_main.MdiChildren
-            hijo.Close()
-        Next
-    End Sub
-
+    Inherits ConHerramienta
     Private Shared Function Calcular(ByVal f As espectroscfe93D_901) As List(Of String)
         Return Modales(Sub() f.btncalc_901.PerformClick())
     End Function

@@ -1,12 +1,6 @@
 ' CFE 2008 wind pressure (904): segments, profile, note, save, copies and status, as a user runs them.
 Public Class Form904Tests
-
-    ' A click on a grid cell, through the stand-in's DataGridView as the mouse raises it.
-    Private Shared Sub Clic(g As C1.Win.C1FlexGrid.C1FlexGrid, fila As Integer)
-        Dim v = CType(g.Controls(0), DataGridView)
-        v.CurrentCell = v(1, fila - 1)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {New DataGridViewCellEventArgs(1, fila - 1)})
-    End Sub
+    Inherits ConHerramienta
 
     Private Shared Function Tabla(g As C1.Win.C1FlexGrid.C1FlexGrid) As String
         Return String.Join(" ", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g(r, 0) & ":" & g(r, 1)))
@@ -32,10 +26,10 @@ Public Class Form904Tests
     Public Sub W1_SegmentTableAddEditDeleteClear()
         Dim f = Abierto("MKS", "0", "20", 1, 1, "150", "10", "20", "30", "40")
         Assert.Equal("1:10 2:20 3:30 4:40 :", Tabla(f.grid1_904))
-        Clic(f.grid1_904, 2)
+        Clic(f.grid1_904, 2, 1)
         Assert.Equal("20", f.txtz_904.Text)
         f.txtz_904.Text = "25" : f.btnedit_904.PerformClick()
-        Clic(f.grid1_904, 1)
+        Clic(f.grid1_904, 1, 1)
         f.btndel_904.PerformClick()
         Assert.Equal("1:25 2:30 3:40 :", Tabla(f.grid1_904))
         f.txtz_904.Text = "" : f.btndel_904.PerformClick()

@@ -2,15 +2,7 @@
 ' Tb 0.6, Tc 2, r 1/2, k 3/2; group A2 (factor 1.5), Q 4, Ro 3, rho 1.25. Design at T = 0 is
 ' ao/(Ro + 1)/rho·1.5 = 30 cm/s2, at Ta c/cq/Ro/rho·1.5 with cq = 1 + 3·sqrt(1/1.5)·(0.1/0.6).
 Public Class Form905Tests
-    Implements IDisposable
-
-    ' Closing the tool after each test disposes its controls before the runner unloads.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In MyProject.Forms.gallalia_main.MdiChildren
-            f.Close()
-        Next
-    End Sub
-
+    Inherits ConHerramienta
     Private Shared Function Abierto(ByVal unidades As String, ByVal aor As String, ByVal deltat As String) As espectroscfe15D_905
         Dim f = Abrir(Of espectroscfe15D_905)(unidades, "905")
         f.txtaor_905.Text = aor

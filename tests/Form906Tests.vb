@@ -1,16 +1,7 @@
 ' NTC 2004 spectrum (906): each job through the form as the main window opens it.
 ' Expected values worked out from the NTC 2004 table in Parametros_ntc04 and Espectro_tipo_1.
 Public Class Form906Tests
-    Implements IDisposable
-
-    ' A tool left open after its status bar changed is finalized at the end of the run, where
-    ' Mono's X11 back buffers fail and end the runner; so each test closes it as a user would.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each hijo As Form In MyProject.Forms.gallalia_main.MdiChildren
-            hijo.Close()
-        Next
-    End Sub
-
+    Inherits ConHerramienta
     Private Shared Function Calcular(ByVal f As espectrosntc04D_906) As List(Of String)
         Return Modales(Sub() f.btncalc_906.PerformClick())
     End Function

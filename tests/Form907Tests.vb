@@ -1,5 +1,6 @@
 ' Wind pressure NTC 2004 (907): segments, profile and note, save, copies, results status.
 Public Class Form907Tests
+    Inherits ConHerramienta
 
     ' Opens the tool in the units given, picks group, zone, terrain and roughness, adds heights.
     Private Shared Function Lleno(ByVal u As String, ByVal gzTR As Integer(), ParamArray z() As String) As vientontc04D_907
@@ -12,20 +13,9 @@ Public Class Form907Tests
         Return f
     End Function
 
-    ' A click on a cell, passed on as the stand-in passes the view's CellClick.
-    Private Shared Sub Clic(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal r As Integer, ByVal c As Integer)
-        Dim v = CType(g.Controls(0), DataGridView)
-        v.CurrentCell = v.Rows(r - 1).Cells(c)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {New DataGridViewCellEventArgs(c, r - 1)})
-    End Sub
-
     ' Column c below the header, blank entry row included: "10,35,".
     Private Shared Function Col(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal c As Integer) As String
         Return String.Join(",", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) CStr(g(r, c))))
-    End Function
-
-    Private Shared Function Puntos(ByVal a As C1.Win.C1Chart.ChartDataArray) As Double()
-        Return CType(a.GetType().GetField("values", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(a), Double())
     End Function
 
     Private Shared ReadOnly Caption As String = "Gallalia " & MyProject.Forms.gallalia_main.version

@@ -3,15 +3,7 @@
 ' Design divides by cq·(k1·q_1 + lambda): at T = 0 cq = 1, eta = 1.25·2 + 0.5; at Ta cq = 4,
 ' eta = 2.5.
 Public Class Form908Tests
-    Implements IDisposable
-
-    ' Closing the tool after each test disposes its controls before the runner unloads.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In MyProject.Forms.gallalia_main.MdiChildren
-            f.Close()
-        Next
-    End Sub
-
+    Inherits ConHerramienta
     Private Shared Function Abierto(ByVal unidades As String, ByVal deltat As String) As espectrosntc17D_908
         Dim f = Abrir(Of espectrosntc17D_908)(unidades, "908")
         f.combogrupo_908.SelectedIndex = 2

@@ -1,12 +1,6 @@
 ' NTC 2017 wind pressure (909): segments, profile, note, save, copies and status, as a user runs them.
 Public Class Form909Tests
-
-    ' A click on a grid cell, through the stand-in's DataGridView as the mouse raises it.
-    Private Shared Sub Clic(g As C1.Win.C1FlexGrid.C1FlexGrid, fila As Integer)
-        Dim v = CType(g.Controls(0), DataGridView)
-        v.CurrentCell = v(1, fila - 1)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {New DataGridViewCellEventArgs(1, fila - 1)})
-    End Sub
+    Inherits ConHerramienta
 
     Private Shared Function Tabla(g As C1.Win.C1FlexGrid.C1FlexGrid) As String
         Return String.Join(" ", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g(r, 0) & ":" & g(r, 1)))
@@ -34,10 +28,10 @@ Public Class Form909Tests
     Public Sub W1_SegmentTableAddEditDeleteClear()
         Dim f = Abierto("MKS", 0, 0, 0, 0, "5", "20", "50", "100")
         Assert.Equal("1:5 2:20 3:50 4:100 :", Tabla(f.grid1_909))
-        Clic(f.grid1_909, 2)
+        Clic(f.grid1_909, 2, 1)
         Assert.Equal("20", f.txtz_909.Text)
         f.txtz_909.Text = "30" : f.btnedit_909.PerformClick()
-        Clic(f.grid1_909, 1)
+        Clic(f.grid1_909, 1, 1)
         f.btndel_909.PerformClick()
         Assert.Equal("1:30 2:50 3:100 :", Tabla(f.grid1_909))
         f.txtz_909.Text = "" : f.btndel_909.PerformClick()

@@ -1,5 +1,6 @@
 ' The main window: it opens each tool inside itself, with the unit system and theme picked.
 Public Class MainTests
+    Inherits ConHerramienta
 
     <Fact>
     Public Sub EachToolOpensInsideTheMainWindowWithTheUnitsPicked()
