@@ -283,8 +283,8 @@ Namespace C1.Win.C1Chart
             MyBase.New(chart)
             X = New ChartDataArray(chart)
             Y = New ChartDataArray(chart)
-            LineStyle = New LineStyle(chart)
-            SymbolStyle = New SymbolStyle(chart)
+            LineStyle = New LineStyle()
+            SymbolStyle = New SymbolStyle()
         End Sub
 
         Public ReadOnly Property X As ChartDataArray
@@ -318,69 +318,17 @@ Namespace C1.Win.C1Chart
         End Sub
     End Class
 
+    ' Styles are read when the chart is next drawn, which the data or label change that comes
+    ' with them asks for.
     Public Class LineStyle
-        Inherits ChartPart
-
-        Private col As Color = Color.Black
-        Private thick As Integer = 1
-
-        Friend Sub New(chart As C1Chart)
-            MyBase.New(chart)
-        End Sub
-
-        Public Property Color As Color
-            Get
-                Return col
-            End Get
-            Set(value As Color)
-                col = value
-                chart.Invalidate()
-            End Set
-        End Property
-
-        Public Property Thickness As Integer
-            Get
-                Return thick
-            End Get
-            Set(value As Integer)
-                thick = value
-                chart.Invalidate()
-            End Set
-        End Property
-
+        Public Property Color As Color = Color.Black
+        Public Property Thickness As Integer = 1
         Public Property Pattern As LinePatternEnum
     End Class
 
     Public Class SymbolStyle
-        Inherits ChartPart
-
-        Private col As Color = Color.Black
-        Private sz As Integer = 5
-
-        Friend Sub New(chart As C1Chart)
-            MyBase.New(chart)
-        End Sub
-
-        Public Property Color As Color
-            Get
-                Return col
-            End Get
-            Set(value As Color)
-                col = value
-                chart.Invalidate()
-            End Set
-        End Property
-
-        Public Property Size As Integer
-            Get
-                Return sz
-            End Get
-            Set(value As Integer)
-                sz = value
-                chart.Invalidate()
-            End Set
-        End Property
-
+        Public Property Color As Color = Color.Black
+        Public Property Size As Integer = 5
         Public Property Shape As SymbolShapeEnum
     End Class
 
