@@ -22,6 +22,16 @@ Public Module Ayuda
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {New DataGridViewCellEventArgs(c, r - 1)})
     End Sub
 
+    ' Column c below the header, blank entry row included: "10,30,".
+    Public Function Col(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal c As Integer) As String
+        Return String.Join(",", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) CStr(g(r, c))))
+    End Function
+
+    ' The segment table as "number:z" pairs, blank entry row included: "1:10 2:20 :".
+    Public Function Tabla(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid) As String
+        Return String.Join(" ", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g(r, 0) & ":" & g(r, 1)))
+    End Function
+
     ' The values a chart series holds.
     Public Function Puntos(ByVal a As C1.Win.C1Chart.ChartDataArray) As Double()
         Return CType(a.GetType().GetField("values", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(a), Double())

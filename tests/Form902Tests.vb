@@ -12,11 +12,6 @@ Public Class Form902Tests
         Return f
     End Function
 
-    ' Column c below the header, blank entry row included: "10,30,".
-    Private Shared Function Col(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal c As Integer) As String
-        Return String.Join(",", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) CStr(g(r, c))))
-    End Function
-
     Private Shared ReadOnly Caption As String = "Gallalia " & MyProject.Forms.gallalia_main.version
 
     <Fact>

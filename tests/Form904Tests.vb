@@ -2,10 +2,6 @@
 Public Class Form904Tests
     Inherits ConHerramienta
 
-    Private Shared Function Tabla(g As C1.Win.C1FlexGrid.C1FlexGrid) As String
-        Return String.Join(" ", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g(r, 0) & ":" & g(r, 1)))
-    End Function
-
     ' hm, τ, terrain (index), FT (index), VR and the heights, typed and picked as a user would.
     Private Shared Function Abierto(unidades As String, hm As String, temp As String, terreno As Integer, ft As Integer, vel As String, ParamArray z() As String) As vientocfe08D_904
         Dim f = Abrir(Of vientocfe08D_904)(unidades, "904")

@@ -2,10 +2,6 @@
 Public Class Form909Tests
     Inherits ConHerramienta
 
-    Private Shared Function Tabla(g As C1.Win.C1FlexGrid.C1FlexGrid) As String
-        Return String.Join(" ", Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g(r, 0) & ":" & g(r, 1)))
-    End Function
-
     ' Group, zone, terrain and roughness picked by index, then the heights typed.
     Private Shared Function Abierto(unidades As String, grupo As Integer, zona As Integer, terreno As Integer, rugosidad As Integer, ParamArray z() As String) As vientontc17D_909
         Dim f = Abrir(Of vientontc17D_909)(unidades, "909")
