@@ -53,9 +53,9 @@ Public Class subrutinas_900
             End If
             tlist.Add(CDbl(t))
             ' Rounding to two decimals stops repeated additions from drifting, so grid points can
-            ' equal ta, tb or tmax exactly. It also means deltat must be at least 0.005, or t
-            ' stops advancing and the loop never ends.
-            t = Math.Round(t + deltat, 2)
+            ' equal ta, tb or tmax exactly. A step below 0.01 would not advance t past the
+            ' rounding, so the grid step is at least 0.01.
+            t = Math.Round(t + Math.Max(deltat, 0.01), 2)
         Loop
 
         ' Adds tmax when the grid stepped over it, so the list always ends exactly at tmax.
@@ -180,7 +180,7 @@ Public Class subrutinas_900
 
             tlist.Add(CDbl(t))
 
-            t = Math.Round(t + deltat, 2)
+            t = Math.Round(t + Math.Max(deltat, 0.01), 2)
         Loop
 
         If t > tmax Then
@@ -359,7 +359,7 @@ Public Class subrutinas_900
             Else
             End If
             tlist.Add(CDbl(t))
-            t = Math.Round(t + deltat, 2)
+            t = Math.Round(t + Math.Max(deltat, 0.01), 2)
         Loop
 
         If t > tmax Then

@@ -610,11 +610,11 @@ Public Class vientocfe08D_904
                     alphap = 0.29
                 Else
                 End If
-                ' F'rz is held constant at or below 10 m, the same way Frz is.
-                If zp <= 10 Then
+                ' F'rz is taken at zs and held constant at or below 10 m, the same way Frz is.
+                If zs <= 10 Then
                     F1p = 0.702 * cup
                 Else
-                    F1p = 0.702 * cup * (zp / 10) ^ alphap
+                    F1p = 0.702 * cup * (zs / 10) ^ alphap
                 End If
                 Me.txtres_904.AppendText("Exposure coefficient for mean wind speed F'rz = " & Format(F1p, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)

@@ -367,7 +367,7 @@ Public Class vientocfe93D_902
                     h_902 = CDbl(txth_902.Text) * 1
                 Else
                 End If
-                If h_902 < 0 Then
+                If h_902 <= 0 Then
                     txth_902.BackColor = Color.GreenYellow
                     tabdatos_902.SelectedIndex = 0
                     Exit Sub
@@ -382,7 +382,7 @@ Public Class vientocfe93D_902
                 ' f1 is taken in Hz and the damping ratio is dimensionless in every unit system,
                 ' so neither is converted.
                 f1_902 = CDbl(txtf1_902.Text)
-                If f1_902 < 0 Then
+                If f1_902 <= 0 Then
                     txtf1_902.BackColor = Color.GreenYellow
                     tabdatos_902.SelectedIndex = 0
                     Exit Sub

@@ -383,7 +383,7 @@ Public Class vientontc04D_907
                 Else
                 End If
 
-                If h_907 < 0 Then
+                If h_907 <= 0 Then
                     txth_907.BackColor = Drawing.Color.GreenYellow
                     tabdatos_907.SelectedIndex = 0
                     Exit Sub
@@ -410,8 +410,7 @@ Public Class vientontc04D_907
                 Exit Sub
             Else
                 amort_907 = CDbl(txtamort_907.Text)
-                ' Damping is the only input where zero is also refused, because it is a divisor in
-                ' G.
+                ' Damping refuses zero, as h does, because it is a divisor in G.
                 If amort_907 <= 0 Then
                     txtamort_907.BackColor = Drawing.Color.GreenYellow
                     tabdatos_907.SelectedIndex = 0
@@ -718,12 +717,11 @@ Public Class vientontc04D_907
 
                 Dim gp907 As Double
                 ' For example, ν = 0.5 Hz gives ln(1800) = 7.50 and g = (3.872 + 0.150) × 0.4348 ≈
-                ' 1.75. When 3600·ν ≤ 1 the logarithm is not positive and Math.Sqrt returns NaN.
-                ' The 1.48 floor below does not catch that case, because comparisons with NaN are
-                ' false.
+                ' 1.75. When 3600·ν ≤ 1 the logarithm is not positive and Math.Sqrt returns NaN,
+                ' which the 1.48 floor below also replaces.
                 gp907 = (Math.Sqrt(2 * Math.Log(3600 * xinf907)) + 0.58 / Math.Sqrt(2 * Math.Log(3600 * xinf907))) * 0.4347826086956522
 
-                If gp907 < 1.48 Then
+                If gp907 < 1.48 Or Double.IsNaN(gp907) Then
                     gp907 = 1.48
                 End If
 
@@ -732,8 +730,7 @@ Public Class vientontc04D_907
 
                 Dim csm866d As Double
 
-                ' ζ divides here. That is why the damping check rejects zero, while the other
-                ' inputs only reject negative values.
+                ' ζ divides here. That is why the damping check rejects zero.
                 csm866d = 0.43 + gp907 * Math.Sqrt(resp_res_907 / factorpico_907 * (resp_back_907 + factorsize_907 * resp_int_907 / amort_907))
 
                 If csm866d < 1 Then

@@ -855,11 +855,11 @@ Public Class vientontc17D_909
                 zbar = f1 * Math.Sqrt(S2 / (B2 + S2))
 
                 ' zbar is the expected frequency f1 * sqrt(S2 / (B2 + S2)). Example: zbar = 0.5 Hz
-                ' gives ln 300 = 5.70, so g = 3.38 + 0.18 = 3.56. Any result below 3 is raised to
-                ' 3.
+                ' gives ln 300 = 5.70, so g = 3.38 + 0.18 = 3.56. Any result below 3, or NaN when
+                ' 600 * zbar is below 1, is raised to 3.
                 g = Math.Sqrt(2 * Math.Log(600 * zbar)) + 0.6 / Math.Sqrt(2 * Math.Log(600 * zbar))
 
-                If g < 3 Then
+                If g < 3 Or Double.IsNaN(g) Then
                     g = 3
                 Else
                 End If

@@ -128,6 +128,10 @@ Public Class Form902Tests
         f.txtb_902.Text = "20" : f.txtd_902.Text = "20" : f.txth_902.Text = "60" : f.txtf1_902.Text = "1" : f.txtamort_902.Text = "0"
         f.btncalc_902.PerformClick()
         Assert.Equal(Color.GreenYellow, f.txtamort_902.BackColor)
+        ' A height of zero is out of range too, as 914 / h bounds the background sum.
+        f.txtamort_902.Text = "0.01" : f.txth_902.Text = "0"
+        f.btncalc_902.PerformClick()
+        Assert.Equal(Color.GreenYellow, f.txth_902.BackColor)
         Assert.Equal("Results: Not available", f.RibbonLabel1.Text)
     End Sub
 

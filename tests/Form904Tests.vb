@@ -56,15 +56,17 @@ Public Class Form904Tests
 
     <Fact>
     Public Sub W2_DynamicResponseWithTypedFT()
-        ' SI: 40 m/s = 144 km/h, FT typed 1.1. At z = 10: Lzs = 300 * 0.18^0.52 = 122.99, V'D = 1.1 *
-        ' 0.702 * 40 = 30.89 m/s, FAD = 0.9214, qz = 0.9214 * 0.0048 * 1.0168 * 158.4^2 = 112.83 kg/m2.
+        ' SI: 40 m/s = 144 km/h, FT typed 1.1. At zs = 36 for every segment: Lzs = 300 * 0.18^0.52 =
+        ' 122.99, V'D = 1.1 * 0.702 * 3.6^0.16 * 40 = 37.91 m/s, FAD = 0.9515; at z = 10, qz = 0.9515 *
+        ' 0.0048 * 1.0168 * 158.4^2 = 116.52 kg/m2.
         Dim f = Abierto("SI", "0", "20", 1, 0, "40", "10", "40")
         f.check1_904.Checked = True
         f.comboft_904.Text = "1.1"
         Dinamico(f, "36")
         f.btncalc_904.PerformClick()
-        Assert.Equal("10.00:1,106.50 40.00:1,634.45 :", Tabla(f.grid2_904))
-        For Each s In {"Length scale of turbulence Lzs [m] = 122.99", "Mean wind speed V'D(zs) [m/s] = 30.89", "Dynamic amplification factor FAD = 0.92",
+        Assert.Equal("10.00:1,142.68 40.00:1,629.48 :", Tabla(f.grid2_904))
+        Assert.Equal(2, f.txtres_904.Text.Split(vbLf).Count(Function(l) l.Contains("V'D(zs) [m/s] = 37.91")))
+        For Each s In {"Length scale of turbulence Lzs [m] = 122.99", "Dynamic amplification factor FAD = 0.95",
                        "Topographic factor FT = 1.1", "Wind speed VR [m/s] = 40", "Dynamic amplification = YES", "Reference height zs [m] = 36",
                        "Natural frequency f1 [Hz] = 1", "Damping ratio ς = 0.01"}
             Assert.Contains(s, f.txtres_904.Text)

@@ -126,6 +126,10 @@ Public Class Form907Tests
         f.txtb_907.Text = "20" : f.txtd_907.Text = "20" : f.txth_907.Text = "60" : f.txtf1_907.Text = "1" : f.txtamort_907.Text = "0"
         f.btncalc_907.PerformClick()
         Assert.Equal(Color.GreenYellow, f.txtamort_907.BackColor)
+        ' A height of zero is out of range too, as 914 / h bounds the background sum.
+        f.txtamort_907.Text = "0.01" : f.txth_907.Text = "0"
+        f.btncalc_907.PerformClick()
+        Assert.Equal(Color.GreenYellow, f.txth_907.BackColor)
         Assert.Equal("Results: Not available", f.RibbonLabel1.Text)
     End Sub
 

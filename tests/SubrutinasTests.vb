@@ -22,6 +22,11 @@ Public Class SubrutinasTests
         Assert.Equal(3.924, CDbl(a(6)), 4)
         Assert.Equal(0.4 * 0.5 / 0.7 * 9.81, CDbl(a(8)), 4)
         Assert.Equal(1.962, CDbl(a(11)), 4)
+        ' A step below the two-decimal rounding still ends, on a 0.01 grid.
+        Dim rutinas = MyProject.Forms.subrutinas_900
+        t.Clear() : a.Clear()
+        Assert.True(Threading.Tasks.Task.Run(Sub() rutinas.Espectro_tipo_1(1, 1, 0.1, 0.4, 0.25, 0.5, 1, 0.05, 0.001, 1, t, a)).Wait(5000))
+        Iguales({0, 0.01, 0.02, 0.03, 0.04, 0.05}, t)
     End Sub
 
     <Fact>
