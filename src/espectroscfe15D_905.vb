@@ -1251,6 +1251,10 @@ jump:
 
         Exit Sub
 macro:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        sw.Close()
         MessageBox.Show("File error!", "Gallalia " _
 + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Sub

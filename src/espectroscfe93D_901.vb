@@ -878,6 +878,10 @@ mensaje_901:
 
         Exit Sub
 Mensaje901:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        myWrite_900.Close()
         MessageBox.Show("File error!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub

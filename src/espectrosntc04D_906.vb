@@ -743,6 +743,10 @@ err:
         MessageBox.Show("File successfully saved!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Exit Sub
 err:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        SaveFile1.Close()
         MessageBox.Show("File error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Sub
     ''' <summary>

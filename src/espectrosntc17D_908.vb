@@ -827,6 +827,10 @@ er_908:
         MessageBox.Show("File successfully saved!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Exit Sub
 err_125:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        sw.Close()
         MessageBox.Show("File error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Exit Sub
         'End

@@ -1287,6 +1287,10 @@ T857:
 
         Exit Sub
 T8145:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        objWriter.Close()
         MessageBox.Show("File error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 

@@ -1327,6 +1327,10 @@ errorhandler:
 
         Exit Sub
 errorhandler:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        archivo_907.Close()
         MessageBox.Show("File error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
     End Sub

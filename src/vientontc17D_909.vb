@@ -1461,6 +1461,10 @@ notamalrdat:
         Exit Sub
 
 errorarchivos:
+        ' Closes the writer if it was opened, whatever its last flush does.
+        On Error GoTo -1
+        On Error Resume Next
+        l.Close()
         MessageBox.Show("File error!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
