@@ -245,7 +245,7 @@ Public Class espectroscfe15D_905
         Dim amor As Double
         ' Damping is entered as a percentage: 5 becomes 0.05.
         amor = CDbl(txtamort_905.Text) / 100
-        If amor < 0.0 Then
+        If amor <= 0.0 Then
             txtamort_905.BackColor = Color.GreenYellow
             tabdatos_905.SelectedIndex = 0
             Exit Sub

@@ -197,7 +197,7 @@ Public Class espectrosntc17D_908
             End If
             ' The box holds a percentage, so 5 becomes 0.05.
             amorti_908 = CDbl(txtamort_908.Text) / 100   'porcentage--> decimal
-            If amorti_908 < 0 Then
+            If amorti_908 <= 0 Then
                 txtamort_908.BackColor = Color.GreenYellow
                 tabdatos_908.SelectedIndex = 0
                 Exit Sub

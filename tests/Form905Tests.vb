@@ -169,6 +169,11 @@ Public Class Form905Tests
         Calcula(f)
         Assert.Equal(Color.GreenYellow, f.comboq_905.BackColor)
         f.comboq_905.Text = "4"
+        ' Zero damping would divide the damping correction by zero.
+        f.txtamort_905.Text = "0"
+        Calcula(f)
+        Assert.Equal(Color.GreenYellow, f.txtamort_905.BackColor)
+        f.txtamort_905.Text = "5"
         f.check2_905.Checked = True
         Calcula(f)
         Assert.Equal(Color.Red, f.txtts_905.BackColor)

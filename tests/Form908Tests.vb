@@ -168,6 +168,10 @@ Public Class Form908Tests
         f.check2_908.Checked = True
         Calcula(f)
         Assert.Equal(Color.Red, f.txtts_908.BackColor)
+        ' Zero damping would divide the damping correction by zero.
+        f.txtamort_908.Text = "0"
+        Calcula(f)
+        Assert.Equal(Color.GreenYellow, f.txtamort_908.BackColor)
     End Sub
 
 End Class
