@@ -251,8 +251,8 @@ Public Class espectroscfe15D_905
             Exit Sub
         End If
 
-        ' tras = 1 switches on degrading behaviour, which also requires a non-negative soil period
-        ' Ts.
+        ' tras = 1 switches on degrading behaviour, which also requires a positive soil period Ts,
+        ' as t / Ts sets the Acd factor.
         If check2_905.Checked = True Then
             tras = 1
             If txtts_905.Text = "" Then
@@ -261,7 +261,7 @@ Public Class espectroscfe15D_905
                 Exit Sub
             End If
             ts = CDbl(txtts_905.Text)
-            If ts < 0.0 Then
+            If ts <= 0.0 Then
                 txtts_905.BackColor = Color.GreenYellow
                 tabdatos_905.SelectedIndex = 0
                 Exit Sub

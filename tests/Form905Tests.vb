@@ -177,6 +177,9 @@ Public Class Form905Tests
         f.check2_905.Checked = True
         Calcula(f)
         Assert.Equal(Color.Red, f.txtts_905.BackColor)
+        f.txtts_905.Text = "0"
+        Calcula(f)
+        Assert.Equal(Color.GreenYellow, f.txtts_905.BackColor)
         ' The parameter routine flags aor the same way and leaves its outputs blank.
         f.txtaor_905.Text = "-5"
         Assert.Equal({Color.GreenYellow.Name, ""}, {f.txtaor_905.BackColor.Name, f.txtao_905.Text})
