@@ -10,7 +10,7 @@ Public Class subrutinas_900
         ' Fills vect and veca with matching periods and accelerations, one pair per period.
         ' Results are appended, so existing list contents are kept. ta = 0 is handled here and
         ' gives the plateau value at t = 0.
-        Dim q2 As Integer
+        Dim i As Integer
         Dim tlist As New ArrayList
         Dim t As Double = 0.0
         Dim xta As Integer = 0
@@ -38,7 +38,7 @@ Public Class subrutinas_900
             If t > ta Then
                 If xta = 1 Then
                 Else
-                    tlist.Add(CDbl(ta))
+                    tlist.Add(ta)
                     xta = 1
                 End If
             Else
@@ -46,12 +46,12 @@ Public Class subrutinas_900
             If t > tb Then
                 If xtb = 1 Then
                 Else
-                    tlist.Add(CDbl(tb))
+                    tlist.Add(tb)
                     xtb = 1
                 End If
             Else
             End If
-            tlist.Add(CDbl(t))
+            tlist.Add(t)
             ' Rounding to two decimals stops repeated additions from drifting, so grid points can
             ' equal ta, tb or tmax exactly. A step below 0.01 would not advance t past the
             ' rounding, so the grid step is at least 0.01.
@@ -62,14 +62,14 @@ Public Class subrutinas_900
         If t > tmax Then
             If xtmax = 1 Then
             Else
-                tlist.Add(CDbl(tmax))
+                tlist.Add(tmax)
                 xtmax = 1
             End If
         Else
         End If
 
-        For q2 = 1 To tlist.Count
-            t = CDbl(tlist(q2 - 1))
+        For i = 1 To tlist.Count
+            t = CDbl(tlist(i - 1))
             If t <= ta Then
                 If ta = 0.0 Then
                     cq = q * firreg
@@ -91,8 +91,8 @@ Public Class subrutinas_900
                 ' Multiplies by g = 9.81, so the output is in m/s² when ao and c are given as
                 ' fractions of g.
                 spa = spa * 9.81
-                vect.Add(CDbl(t))
-                veca.Add(CDbl(spa))
+                vect.Add(t)
+                veca.Add(spa)
             Else
                 If t <= tb Then
                     cq = q * firreg
@@ -103,8 +103,8 @@ Public Class subrutinas_900
                     End If
                     spa = c * (1.0 / cq) * factor
                     spa = spa * 9.81
-                    vect.Add(CDbl(t))
-                    veca.Add(CDbl(spa))
+                    vect.Add(t)
+                    veca.Add(spa)
                 Else
                     cq = q * firreg
                     If cq < 1.0 Then
@@ -116,8 +116,8 @@ Public Class subrutinas_900
                     ' ordinate decays with exponent r.
                     spa = c * ((tb / t) ^ r) * (1.0 / cq) * factor
                     spa = spa * 9.81
-                    vect.Add(CDbl(t))
-                    veca.Add(CDbl(spa))
+                    vect.Add(t)
+                    veca.Add(spa)
                 End If
             End If
         Next
@@ -127,7 +127,7 @@ Public Class subrutinas_900
 
         ' Uses the same period grid and output lists as Espectro_tipo_1, with tc as a third
         ' corner.
-        Dim q2 As Integer
+        Dim i As Integer
         Dim tlist As New ArrayList
         Dim t As Double = 0.0
         Dim xta As Integer = 0
@@ -156,7 +156,7 @@ Public Class subrutinas_900
             If t > ta Then
                 If xta = 1 Then
                 Else
-                    tlist.Add(CDbl(ta))
+                    tlist.Add(ta)
                     xta = 1
                 End If
             Else
@@ -164,7 +164,7 @@ Public Class subrutinas_900
             If t > tb Then
                 If xtb = 1 Then
                 Else
-                    tlist.Add(CDbl(tb))
+                    tlist.Add(tb)
                     xtb = 1
                 End If
             Else
@@ -172,13 +172,13 @@ Public Class subrutinas_900
             If t > tc Then
                 If xtc = 1 Then
                 Else
-                    tlist.Add(CDbl(tc))
+                    tlist.Add(tc)
                     xtc = 1
                 End If
             Else
             End If
 
-            tlist.Add(CDbl(t))
+            tlist.Add(t)
 
             t = Math.Round(t + Math.Max(deltat, 0.01), 2)
         Loop
@@ -186,14 +186,14 @@ Public Class subrutinas_900
         If t > tmax Then
             If xtmax = 1 Then
             Else
-                tlist.Add(CDbl(tmax))
+                tlist.Add(tmax)
                 xtmax = 1
             End If
         Else
         End If
 
-        For q2 = 1 To tlist.Count
-            t = CDbl(tlist(q2 - 1))
+        For i = 1 To tlist.Count
+            t = CDbl(tlist(i - 1))
             If t <= ta Then
                 ' Damping correction is 1 at amort = 0.05; amort = 0.10 gives 0.5^0.45 ≈ 0.73.
                 ' amort must be nonzero.
@@ -226,8 +226,8 @@ Public Class subrutinas_900
                 ' Scaled by 0.01 rather than the 9.81 used in the other two routines, so ao and c
                 ' take different units here.
                 spa = spa * 0.01
-                vect.Add(CDbl(t))
-                veca.Add(CDbl(spa))
+                vect.Add(t)
+                veca.Add(spa)
             Else
                 If t <= tb Then
                     eta_i = (0.05 / amort) ^ 0.45
@@ -252,8 +252,8 @@ Public Class subrutinas_900
 
                     spa = (c * eta_i) * (1.0 / cq) * (1.0 / eta) * (1.0 / fredun) * factoracd * factor
                     spa = spa * 0.01
-                    vect.Add(CDbl(t))
-                    veca.Add(CDbl(spa))
+                    vect.Add(t)
+                    veca.Add(spa)
                 Else
                     If t <= tc Then
                         eta_i = (0.05 / amort) ^ 0.45
@@ -280,8 +280,8 @@ Public Class subrutinas_900
 
                         spa = (c * eta_i * ((tb / t) ^ r)) * (1.0 / cq) * (1.0 / eta) * (1.0 / fredun) * factoracd * factor
                         spa = spa * 0.01
-                        vect.Add(CDbl(t))
-                        veca.Add(CDbl(spa))
+                        vect.Add(t)
+                        veca.Add(spa)
                     Else
                         ' The exponent shrinks once t passes tc, so the damping correction tends
                         ' to 1 at long periods; at t = 2·tc the exponent is half of 0.45.
@@ -311,8 +311,8 @@ Public Class subrutinas_900
                         tstc = (k + (1.0 - k) * (tc / t) ^ 2.0)
                         spa = (c * eta_i * ((tb / tc) ^ r) * tstc * (tc / t) ^ 2.0) * (1.0 / cq) * (1.0 / eta) * (1.0 / fredun) * factoracd * factor
                         spa = spa * 0.01
-                        vect.Add(CDbl(t))
-                        veca.Add(CDbl(spa))
+                        vect.Add(t)
+                        veca.Add(spa)
                     End If
                 End If
             End If
@@ -323,7 +323,7 @@ Public Class subrutinas_900
 
         ' Uses the same period grid as Espectro_tipo_1. Damping, ductility and overstrength are
         ' evaluated again for each period.
-        Dim q2 As Integer
+        Dim i As Integer
         Dim tlist As New ArrayList
         Dim t As Double = 0.0
         Dim xta As Integer = 0
@@ -345,7 +345,7 @@ Public Class subrutinas_900
             If t > ta Then
                 If xta = 1 Then
                 Else
-                    tlist.Add(CDbl(ta))
+                    tlist.Add(ta)
                     xta = 1
                 End If
             Else
@@ -353,26 +353,26 @@ Public Class subrutinas_900
             If t > tb Then
                 If xtb = 1 Then
                 Else
-                    tlist.Add(CDbl(tb))
+                    tlist.Add(tb)
                     xtb = 1
                 End If
             Else
             End If
-            tlist.Add(CDbl(t))
+            tlist.Add(t)
             t = Math.Round(t + Math.Max(deltat, 0.01), 2)
         Loop
 
         If t > tmax Then
             If xtmax = 1 Then
             Else
-                tlist.Add(CDbl(tmax))
+                tlist.Add(tmax)
                 xtmax = 1
             End If
         Else
         End If
 
-        For q2 = 1 To tlist.Count
-            t = CDbl(tlist(q2 - 1))
+        For i = 1 To tlist.Count
+            t = CDbl(tlist(i - 1))
             If (amortcheck = 1) Then
                 'AMORTIGUAMIENTO
                 If (ts <= 0.5) Then
@@ -454,8 +454,8 @@ Public Class subrutinas_900
 
                 spa = (ao + (factorcut * c - ao) * (t / ta)) * (1.0 / cq_1) * (1.0 / eta) * factor 'm/s2
                 spa = spa * 9.81
-                vect.Add(CDbl(t))
-                veca.Add(CDbl(spa))
+                vect.Add(t)
+                veca.Add(spa)
 
             ElseIf (t <= tb) Then
                 cq_1 = 1.0 + (q - 1.0) * Math.Sqrt(factorcut / k)
@@ -489,8 +489,8 @@ Public Class subrutinas_900
                 End If
                 spa = (factorcut * c * (1.0 / cq_1) * (1.0 / eta)) * factor 'm/s2
                 spa = spa * 9.81
-                vect.Add(CDbl(t))
-                veca.Add(CDbl(spa))
+                vect.Add(t)
+                veca.Add(spa)
             Else
                 aeje_1 = (k + (1.0 - k) * (tb / t) ^ 2.0)
                 cq_1 = 1.0 + (q - 1.0) * Math.Sqrt(((factorcut * aeje_1) / k))
@@ -526,8 +526,8 @@ Public Class subrutinas_900
                 ' parameter r.
                 spa = ((factorcut * c * aeje_1 * ((tb / t) ^ 2.0)) * (1.0 / cq_1) * (1.0 / eta)) * factor 'm/s2
                 spa = spa * 9.81
-                vect.Add(CDbl(t))
-                veca.Add(CDbl(spa))
+                vect.Add(t)
+                veca.Add(spa)
             End If
         Next
     End Sub

@@ -307,23 +307,23 @@ Public Class espectroscfe93D_901
         subrutinas_900.Espectro_tipo_1(variacionq_900, factorirreg_900, valorao_900, valorc_900, valorta_900, valortb_900, valorr_900, valortmax_900, valordelta_900, factor_900, vectdiseno_901, vecadiseno_901)
 
         ' Grid row 0 is the header, so list index i goes to row i + 1.
-        For canal_901 As Integer = 1 To vectdiseno_901.Count
+        For i_901 As Integer = 1 To vectdiseno_901.Count
 
             If check3_901.Checked = True Then
-                grid1_901(canal_901, 0) = Format(vectdiseno_901(canal_901 - 1), "###,###,##0.00")
+                grid1_901(i_901, 0) = Format(vectdiseno_901(i_901 - 1), "###,###,##0.00")
                 ' Division by 9.81 converts m/s2 to a/g, e.g. 2.45 m/s2 becomes 0.250.
-                grid1_901(canal_901, 1) = Format(vecadiseno_901(canal_901 - 1) / 9.81, "###,###,##0.000")
+                grid1_901(i_901, 1) = Format(vecadiseno_901(i_901 - 1) / 9.81, "###,###,##0.000")
             Else
-                grid1_901(canal_901, 0) = Format(vectdiseno_901(canal_901 - 1), "###,###,##0.00")
+                grid1_901(i_901, 0) = Format(vectdiseno_901(i_901 - 1), "###,###,##0.00")
                 If gallalia_main.unidades = "MKS" Then
-                    grid1_901(canal_901, 1) = Format(vecadiseno_901(canal_901 - 1), "###,###,##0.00")
+                    grid1_901(i_901, 1) = Format(vecadiseno_901(i_901 - 1), "###,###,##0.00")
                 Else
                     If gallalia_main.unidades = "US" Then
                         ' Division by 0.3048 converts m/s2 to ft/s2, e.g. 2.45 m/s2 becomes 8.04.
-                        grid1_901(canal_901, 1) = Format(vecadiseno_901(canal_901 - 1) / 0.3048, "###,###,##0.00")
+                        grid1_901(i_901, 1) = Format(vecadiseno_901(i_901 - 1) / 0.3048, "###,###,##0.00")
                     Else
                         If gallalia_main.unidades = "SI" Then
-                            grid1_901(canal_901, 1) = Format(vecadiseno_901(canal_901 - 1) / 1, "###,###,##0.00")
+                            grid1_901(i_901, 1) = Format(vecadiseno_901(i_901 - 1) / 1, "###,###,##0.00")
                         Else
                         End If
                     End If
@@ -336,30 +336,30 @@ Public Class espectroscfe93D_901
 
         Next
 
-        Dim x_901 As Integer = vectdiseno_901.Count
+        Dim elementos_901 As Integer = vectdiseno_901.Count
 
         ' With zero points the upper bound is -1, which gives empty arrays and skips the loop
         ' below.
-        Dim vectordisi_901(x_901 - 1) As Double
-        Dim vectorsadi_901(x_901 - 1) As Double
+        Dim tdiseno_901(elementos_901 - 1) As Double
+        Dim adiseno_901(elementos_901 - 1) As Double
 
         ' The chart arrays repeat the grid's conversion so the plot and the table show the same
         ' units.
-        For o_901 As Integer = 0 To x_901 - 1
+        For o_901 As Integer = 0 To elementos_901 - 1
 
             If check3_901.Checked = True Then
-                vectordisi_901(o_901) = vectdiseno_901(o_901)
-                vectorsadi_901(o_901) = vecadiseno_901(o_901) / 9.81
+                tdiseno_901(o_901) = vectdiseno_901(o_901)
+                adiseno_901(o_901) = vecadiseno_901(o_901) / 9.81
             Else
-                vectordisi_901(o_901) = vectdiseno_901(o_901)
+                tdiseno_901(o_901) = vectdiseno_901(o_901)
                 If gallalia_main.unidades = "MKS" Then
-                    vectorsadi_901(o_901) = vecadiseno_901(o_901)
+                    adiseno_901(o_901) = vecadiseno_901(o_901)
                 Else
                     If gallalia_main.unidades = "US" Then
-                        vectorsadi_901(o_901) = vecadiseno_901(o_901) / 0.3048
+                        adiseno_901(o_901) = vecadiseno_901(o_901) / 0.3048
                     Else
                         If gallalia_main.unidades = "SI" Then
-                            vectorsadi_901(o_901) = vecadiseno_901(o_901) / 1
+                            adiseno_901(o_901) = vecadiseno_901(o_901) / 1
                         Else
                         End If
                     End If
@@ -368,8 +368,8 @@ Public Class espectroscfe93D_901
 
         Next
 
-        ds1_901.X.CopyDataIn(vectordisi_901)
-        ds1_901.Y.CopyDataIn(vectorsadi_901)
+        ds1_901.X.CopyDataIn(tdiseno_901)
+        ds1_901.Y.CopyDataIn(adiseno_901)
 
         ds1_901.SymbolStyle.Color = Color.DodgerBlue
         ds1_901.SymbolStyle.Shape = C1.Win.C1Chart.SymbolShapeEnum.Box
@@ -811,7 +811,7 @@ mensaje_901:
         Dim contador_900 As Integer
         Dim nombre_900 As String
         Dim direc_901 As String
-        Dim carga_901 As String
+        Dim vnombre_901 As String
 
         Dim objDialog_900 As New SaveFileDialog
         objDialog_900.Title = "Gallalia " + gallalia_main.version + " - Save file"
@@ -831,7 +831,7 @@ mensaje_901:
         Dim myWrite_900 As System.IO.StreamWriter = New System.IO.StreamWriter(direc_901)
 
         nombre_900 = ""
-        carga_901 = ""
+        vnombre_901 = ""
 
         For contador_900 = 1 To Len(direc_901)
             ' Walks backward from four characters before the end, which skips a three-letter
@@ -845,10 +845,10 @@ mensaje_901:
         Next contador_900
 
         For contador_900 = 0 To Len(nombre_900) - 1
-            carga_901 = carga_901 + Mid(nombre_900, Len(nombre_900) - contador_900, 1)
+            vnombre_901 = vnombre_901 + Mid(nombre_900, Len(nombre_900) - contador_900, 1)
         Next contador_900
 
-        Dim barra_900 As Integer
+        Dim i_901 As Integer
         Dim cadena_900 As String
 
         cadena_900 = ""
@@ -857,7 +857,7 @@ mensaje_901:
         ' files receive just the period and acceleration pairs.
         If objDialog_900.FilterIndex = 1 Then
             cadena_900 = cadena_900 + "SPECTRUM" + vbCrLf
-            cadena_900 = cadena_900 + carga_901 + vbCrLf
+            cadena_900 = cadena_900 + vnombre_901 + vbCrLf
             cadena_900 = cadena_900 + "0  0  0  1" + vbCrLf
             ' The point count is Rows.Count - 2 because the grid always holds the header row plus
             ' one trailing blank row beyond the data.
@@ -867,9 +867,9 @@ mensaje_901:
 
         ' The file takes the grid text as displayed, so values carry the current units or a/g and
         ' the grid's thousands-separator format.
-        For barra_900 = 1 To grid1_901.Rows.Count - 2
-            cadena_900 = cadena_900 & grid1_901(barra_900, 0) & "  " & grid1_901(barra_900, 1) & vbCrLf
-        Next barra_900
+        For i_901 = 1 To grid1_901.Rows.Count - 2
+            cadena_900 = cadena_900 & grid1_901(i_901, 0) & "  " & grid1_901(i_901, 1) & vbCrLf
+        Next i_901
 
         myWrite_900.Write(cadena_900)
         myWrite_900.Close()

@@ -108,10 +108,10 @@ Public Class espectrosntc04D_906
         vecadiseno_906.Clear()
         RibbonButton1.SmallImage = My.Resources.Resource1.results_white
         RibbonLabel1.Text = "Results: Not available"
-        Dim temp, i As Integer
-        Dim A5p As Double
+        Dim paso, i As Integer
+        Dim Q As Double
         Dim Ao, C, Ta, Tb, r, Tmax, factor, DeltaT As Double
-        Dim F As Double
+        Dim Firreg As Double
         ' Until the computation starts, any conversion error (for example non-numeric text passed
         ' to CDbl) is reported as a data entry error.
         On Error GoTo err1
@@ -125,8 +125,8 @@ Public Class espectrosntc04D_906
                 tabdatos_906.SelectedIndex = 0
                 Exit Sub
             Else
-                A5p = CDbl(comboq_906.Text)
-                If A5p <= 0 Then
+                Q = CDbl(comboq_906.Text)
+                If Q <= 0 Then
                     comboq_906.BackColor = Color.GreenYellow
                     tabdatos_906.SelectedIndex = 0
                     Exit Sub
@@ -136,19 +136,19 @@ Public Class espectrosntc04D_906
             ' Indexes 0 to 4 map to 4, 3, 2, 1.5 and 1. This is the same order as the items
             ' restored in Check1_906_CheckedChanged.
             If comboq_906.SelectedIndex = 0 Then
-                A5p = 4
+                Q = 4
             Else
                 If comboq_906.SelectedIndex = 1 Then
-                    A5p = 3
+                    Q = 3
                 Else
                     If comboq_906.SelectedIndex = 2 Then
-                        A5p = 2
+                        Q = 2
                     Else
                         If comboq_906.SelectedIndex = 3 Then
-                            A5p = 1.5
+                            Q = 1.5
                         Else
                             If comboq_906.SelectedIndex = 4 Then
-                                A5p = 1
+                                Q = 1
                             Else
                                 comboq_906.BackColor = Color.Red
                                 tabdatos_906.SelectedIndex = 0
@@ -161,16 +161,16 @@ Public Class espectrosntc04D_906
         End If
         ' Indexes 0 to 3 map to 1.0, 0.9, 0.8 and 0.7, in the designer's item order.
         If combofirreg_906.SelectedIndex = 0 Then
-            F = 1
+            Firreg = 1
         Else
             If combofirreg_906.SelectedIndex = 1 Then
-                F = 0.9
+                Firreg = 0.9
             Else
                 If combofirreg_906.SelectedIndex = 2 Then
-                    F = 0.8
+                    Firreg = 0.8
                 Else
                     If combofirreg_906.SelectedIndex = 3 Then
-                        F = 0.7
+                        Firreg = 0.7
                     Else
                         combofirreg_906.BackColor = Color.Red
                         tabdatos_906.SelectedIndex = 0
@@ -263,13 +263,13 @@ Public Class espectrosntc04D_906
                 tabdatos_906.SelectedIndex = 0
                 Exit Sub
             Else
-                temp = CType(txtdeltat_906.Text, Integer)
-                If temp <= 0 Then
+                paso = CType(txtdeltat_906.Text, Integer)
+                If paso <= 0 Then
                     txtdeltat_906.BackColor = Color.GreenYellow
                     tabdatos_906.SelectedIndex = 0
                     Exit Sub
                 Else
-                    DeltaT = Tmax / temp
+                    DeltaT = Tmax / paso
                 End If
             End If
         Else
@@ -306,7 +306,7 @@ Public Class espectrosntc04D_906
         barra_906.Value = 0
         ' Argument order must match Espectro_tipo_1. Results are read back from the two lists
         ' after the call.
-        subrutinas_900.Espectro_tipo_1(A5p, F, Ao, C, Ta, Tb, r, Tmax, DeltaT, factor, vectdiseno_906, vecadiseno_906)
+        subrutinas_900.Espectro_tipo_1(Q, Firreg, Ao, C, Ta, Tb, r, Tmax, DeltaT, factor, vectdiseno_906, vecadiseno_906)
 
         ' Each pass writes row i and then appends a row. With n points the grid ends with n + 2
         ' rows: the header, n data rows and one blank trailing row. Btnsave_906_Click relies on
@@ -339,32 +339,32 @@ Public Class espectrosntc04D_906
         Dim j As Integer
         elementos = vectdiseno_906.Count
         ' With zero points, both arrays are empty.
-        Dim thex(elementos - 1), they(elementos - 1) As Double
+        Dim tdiseno(elementos - 1), adiseno(elementos - 1) As Double
 
         ' The same conversions as the grid are applied, so the chart and table always show the
         ' same values.
         For j = 0 To (elementos - 1)
             If check3_906.Checked = True Then
-                thex(j) = vectdiseno_906(j)
-                they(j) = vecadiseno_906(j) / 9.81
+                tdiseno(j) = vectdiseno_906(j)
+                adiseno(j) = vecadiseno_906(j) / 9.81
             Else
-                thex(j) = vectdiseno_906(j)
+                tdiseno(j) = vectdiseno_906(j)
                 If DraleVia.gallalia_main.unidades = "MKS" Then
-                    they(j) = vecadiseno_906(j)
+                    adiseno(j) = vecadiseno_906(j)
                 Else
                     If DraleVia.gallalia_main.unidades = "US" Then
-                        they(j) = vecadiseno_906(j) / 0.3048
+                        adiseno(j) = vecadiseno_906(j) / 0.3048
                     Else
                         If DraleVia.gallalia_main.unidades = "SI" Then
-                            they(j) = vecadiseno_906(j) / 1
+                            adiseno(j) = vecadiseno_906(j) / 1
                         Else
                         End If
                     End If
                 End If
             End If
         Next j
-        ds1_906.X.CopyDataIn(thex)
-        ds1_906.Y.CopyDataIn(they)
+        ds1_906.X.CopyDataIn(tdiseno)
+        ds1_906.Y.CopyDataIn(adiseno)
 
         ' Set ChartData properties to affect the display of the data.
         ' Set markers at each data point.
@@ -704,12 +704,12 @@ err:
         Else
             Exit Sub
         End If
-        Dim filename, filename0 As String
+        Dim nombre, vnombre As String
         Dim i As Integer
         On Error GoTo err
-        Dim SaveFile1 As New StreamWriter(filenameabs)
-        filename = ""
-        filename0 = ""
+        Dim sw As New StreamWriter(filenameabs)
+        nombre = ""
+        vnombre = ""
         ' Walks backwards from the character before the last four, which assumes a four-character
         ' extension such as ".spe", and stops at the last directory separator. The reversed name is then
         ' reversed back, so "C:\data\run1.spe" gives "run1".
@@ -717,17 +717,17 @@ err:
             If Mid(filenameabs, Len(filenameabs) - (i + 3), 1) = System.IO.Path.DirectorySeparatorChar Then
                 Exit For
             End If
-            filename = filename + (Mid(filenameabs, Len(filenameabs) - (i + 3), 1))
+            nombre = nombre + (Mid(filenameabs, Len(filenameabs) - (i + 3), 1))
         Next
-        For i = 0 To Len(filename) - 1
-            filename0 = filename0 + (Mid(filename, Len(filename) - i, 1))
+        For i = 0 To Len(nombre) - 1
+            vnombre = vnombre + (Mid(nombre, Len(nombre) - i, 1))
         Next
         Dim texto As String = ""
         ' Only the first filter (.spe) gets the four-line header: a keyword, the file name, a
         ' fixed line and the point count.
         If savefile.FilterIndex = 1 Then
             texto = texto & "SPECTRUM" & vbNewLine
-            texto = texto & filename0 & vbNewLine
+            texto = texto & vnombre & vbNewLine
             texto = texto & "0  0  0  1" & vbNewLine
             ' Rows.Count - 2 excludes the header row and the trailing blank row added by the
             ' calculation loop.
@@ -738,15 +738,15 @@ err:
         For i = 1 To grid1_906.Rows.Count - 2
             texto = texto & grid1_906(i, 0) & "  " & grid1_906(i, 1) & vbNewLine
         Next
-        SaveFile1.Write(texto)
-        SaveFile1.Close()
+        sw.Write(texto)
+        sw.Close()
         MessageBox.Show("File successfully saved!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Exit Sub
 err:
         ' Closes the writer if it was opened, whatever its last flush does.
         On Error GoTo -1
         On Error Resume Next
-        SaveFile1.Close()
+        sw.Close()
         MessageBox.Show("File error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Sub
     ''' <summary>
