@@ -38,9 +38,9 @@ Public Class espectroscfe15D_905
     ''' soil period box stays disabled until the degrading-behaviour box is checked.
     ''' </summary>
     Private Sub Espectroscfe15D_905_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim aa() As String
-        aa = C1.Win.C1Themes.C1ThemeController.GetThemes
-        Dim style As String = aa(gallalia_main.tema)
+        Dim temas() As String
+        temas = C1.Win.C1Themes.C1ThemeController.GetThemes
+        Dim style As String = temas(gallalia_main.tema)
 
         C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(Me.tabdatos_905, C1.Win.C1Themes.C1ThemeController.GetThemeByName(style, False))
         C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(Me.grid1_905, C1.Win.C1Themes.C1ThemeController.GetThemeByName(style, False))
@@ -107,12 +107,12 @@ Public Class espectroscfe15D_905
         Dim c As Double
         Dim tt As Integer
         Dim jj As Integer
-        Dim ll As String
-        Dim tras As Integer
+        Dim tipo_espectro As String
+        Dim acdcheck As Integer
         Dim ts As Double
 
         Dim deltat As Double
-        Dim mitad As Integer
+        Dim paso As Integer
         Dim factor As Double
 
         ' Any earlier results are discarded before validation, so a failed run leaves an empty
@@ -251,10 +251,10 @@ Public Class espectroscfe15D_905
             Exit Sub
         End If
 
-        ' tras = 1 switches on degrading behaviour, which also requires a positive soil period Ts,
+        ' acdcheck = 1 switches on degrading behaviour, which also requires a positive soil period Ts,
         ' as t / Ts sets the Acd factor.
         If check2_905.Checked = True Then
-            tras = 1
+            acdcheck = 1
             If txtts_905.Text = "" Then
                 txtts_905.BackColor = Color.Red
                 tabdatos_905.SelectedIndex = 0
@@ -267,7 +267,7 @@ Public Class espectroscfe15D_905
                 Exit Sub
             End If
         Else
-            tras = 0
+            acdcheck = 0
         End If
 
 
@@ -405,13 +405,13 @@ Public Class espectroscfe15D_905
                 tabdatos_905.SelectedIndex = 0
                 Exit Sub
             End If
-            mitad = CInt(txtdeltat_905.Text)
-            If mitad <= 0 Then
+            paso = CInt(txtdeltat_905.Text)
+            If paso <= 0 Then
                 txtdeltat_905.BackColor = Color.GreenYellow
                 tabdatos_905.SelectedIndex = 0
                 Exit Sub
             End If
-            deltat = Tmax / mitad
+            deltat = Tmax / paso
         Else
             If txtdeltat_905.Text = "" Then
                 txtdeltat_905.BackColor = Color.Red
@@ -450,7 +450,7 @@ Public Class espectroscfe15D_905
         ' both passes.
         For jj = 1 To 2
             If jj = 1 Then
-                ll = "elastico"
+                tipo_espectro = "elastico"
                 Dim q As Double
                 Dim alfa0 As Double
                 Dim rho0 As Double
@@ -459,11 +459,11 @@ Public Class espectroscfe15D_905
                 alfa0 = 1.0
                 rho0 = 1.0
 
-                Call subrutinas_900.Espectro_tipo_2(q, alfa0, ro, rho0, amor, tras, ll, ts, ao, c, ta, tb, tc, r, k, Tmax, deltat, factor, vectelast_905, vecaelast_905)
+                Call subrutinas_900.Espectro_tipo_2(q, alfa0, ro, rho0, amor, acdcheck, tipo_espectro, ts, ao, c, ta, tb, tc, r, k, Tmax, deltat, factor, vectelast_905, vecaelast_905)
 
             ElseIf jj = 2 Then
-                ll = "diseno"
-                Call subrutinas_900.Espectro_tipo_2(qprimo, alfa, ro, rho, amor, tras, ll, ts, ao, c, ta, tb, tc, r, k, Tmax, deltat, factor, vectdiseno_905, vecadiseno_905)
+                tipo_espectro = "diseno"
+                Call subrutinas_900.Espectro_tipo_2(qprimo, alfa, ro, rho, amor, acdcheck, tipo_espectro, ts, ao, c, ta, tb, tc, r, k, Tmax, deltat, factor, vectdiseno_905, vecadiseno_905)
             Else
             End If
         Next
@@ -497,33 +497,33 @@ Public Class espectroscfe15D_905
         dd = vectdiseno_905.Count
 
         ' Arrays are sized from the period list and filled from both lists with the same index.
-        Dim arreglo1(cc - 1) As Double
-        Dim arreglo2(cc - 1) As Double
+        Dim telast(cc - 1) As Double
+        Dim aelast(cc - 1) As Double
 
-        Dim arreglo3(dd - 1) As Double
-        Dim arreglo4(dd - 1) As Double
+        Dim tdiseno(dd - 1) As Double
+        Dim adiseno(dd - 1) As Double
 
 
         For tt = 0 To cc - 1
             If check4_905.Checked = True Then
-                arreglo1(tt) = vectelast_905.Item(tt)
-                arreglo2(tt) = vecaelast_905.Item(tt) / 9.81
+                telast(tt) = vectelast_905.Item(tt)
+                aelast(tt) = vecaelast_905.Item(tt) / 9.81
             Else
-                arreglo1(tt) = vectelast_905.Item(tt)
+                telast(tt) = vectelast_905.Item(tt)
                 If gallalia_main.unidades = "MKS" Then
-                    arreglo2(tt) = vecaelast_905.Item(tt)
+                    aelast(tt) = vecaelast_905.Item(tt)
                 ElseIf gallalia_main.unidades = "US" Then
-                    arreglo2(tt) = vecaelast_905.Item(tt) / 0.3048
+                    aelast(tt) = vecaelast_905.Item(tt) / 0.3048
                 ElseIf gallalia_main.unidades = "SI" Then
-                    arreglo2(tt) = vecaelast_905.Item(tt) / 1
+                    aelast(tt) = vecaelast_905.Item(tt) / 1
                 Else
                 End If
             End If
         Next
 
         ' Chart data follows the same unit rules as the table, so the two agree.
-        ds1_905.X.CopyDataIn(arreglo1)
-        ds1_905.Y.CopyDataIn(arreglo2)
+        ds1_905.X.CopyDataIn(telast)
+        ds1_905.Y.CopyDataIn(aelast)
         ds1_905.SymbolStyle.Color = Color.Orange
         ds1_905.SymbolStyle.Shape = C1.Win.C1Chart.SymbolShapeEnum.Box
         ds1_905.SymbolStyle.Size = 3
@@ -533,23 +533,23 @@ Public Class espectroscfe15D_905
 
         For tt = 0 To dd - 1
             If check4_905.Checked = True Then
-                arreglo3(tt) = vectdiseno_905.Item(tt)
-                arreglo4(tt) = vecadiseno_905.Item(tt) / 9.81
+                tdiseno(tt) = vectdiseno_905.Item(tt)
+                adiseno(tt) = vecadiseno_905.Item(tt) / 9.81
             Else
-                arreglo3(tt) = vectdiseno_905.Item(tt)
+                tdiseno(tt) = vectdiseno_905.Item(tt)
                 If gallalia_main.unidades = "MKS" Then
-                    arreglo4(tt) = vecadiseno_905.Item(tt)
+                    adiseno(tt) = vecadiseno_905.Item(tt)
                 ElseIf gallalia_main.unidades = "US" Then
-                    arreglo4(tt) = vecadiseno_905.Item(tt) / 0.3048
+                    adiseno(tt) = vecadiseno_905.Item(tt) / 0.3048
                 ElseIf gallalia_main.unidades = "SI" Then
-                    arreglo4(tt) = vecadiseno_905.Item(tt) / 1
+                    adiseno(tt) = vecadiseno_905.Item(tt) / 1
                 Else
                 End If
             End If
         Next
 
-        ds2_905.X.CopyDataIn(arreglo3)
-        ds2_905.Y.CopyDataIn(arreglo4)
+        ds2_905.X.CopyDataIn(tdiseno)
+        ds2_905.Y.CopyDataIn(adiseno)
         ds2_905.SymbolStyle.Color = Color.DodgerBlue
         ds2_905.SymbolStyle.Shape = C1.Win.C1Chart.SymbolShapeEnum.Box
         ds2_905.SymbolStyle.Size = 3

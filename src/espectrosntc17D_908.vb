@@ -184,12 +184,12 @@ Public Class espectrosntc17D_908
             End If
         End If
 
-        Dim semode_908 As Integer
+        Dim amortcheck_908 As Integer
         Dim amorti_908, ts_908 As Double
-        ' Damping and Ts are read only when check2 is on. Otherwise semode is 0 and both stay at
+        ' Damping and Ts are read only when check2 is on. Otherwise amortcheck_908 is 0 and both stay at
         ' 0.
         If check2_908.Checked = True Then
-            semode_908 = 1
+            amortcheck_908 = 1
             If txtamort_908.Text = "" Then
                 txtamort_908.BackColor = Color.Red
                 tabdatos_908.SelectedIndex = 0
@@ -217,7 +217,7 @@ Public Class espectrosntc17D_908
                 Exit Sub
             End If
         Else
-            semode_908 = 0
+            amortcheck_908 = 0
         End If
 
         If txtao_908.Text = "" Or txtao_908.Text = "Sasid" Then
@@ -277,9 +277,9 @@ Public Class espectrosntc17D_908
             tabdatos_908.SelectedIndex = 0
             Exit Sub
         End If
-        Dim koop_908 As Double
-        koop_908 = CDbl(txtk_908.Text)
-        If koop_908 < 0 Then
+        Dim k_908 As Double
+        k_908 = CDbl(txtk_908.Text)
+        If k_908 < 0 Then
             txtk_908.BackColor = Color.GreenYellow
             tabdatos_908.SelectedIndex = 0
             Exit Sub
@@ -362,7 +362,7 @@ Public Class espectrosntc17D_908
 
         Dim tipo_espectro As String
 
-        Dim amplifdinamica, factorREC, nesq As Double
+        Dim q, firreg, factor As Double
         ' Both curves go through the same routine. The elastic pass puts 1 in place of Q, the
         ' irregularity factor and the factor, and fills the elastic vectors. The design pass
         ' passes the user values and fills the design vectors. Arguments are positional, so their
@@ -370,15 +370,15 @@ Public Class espectrosntc17D_908
         For i As Integer = 1 To 2
             If i = 1 Then
                 tipo_espectro = "elastico"
-                amplifdinamica = 1
-                factorREC = 1
-                nesq = 1
-                subrutinas_900.Espectro_tipo_3(amplifdinamica, factorREC, k1_908, semode_908, amorti_908, ts_908, tipo_espectro, _
-                ao_908, c_908, ta_908, tb_908, koop_908, tmax_908, deltat_908, nesq, vectelast_908, vecaelast_908)
+                q = 1
+                firreg = 1
+                factor = 1
+                subrutinas_900.Espectro_tipo_3(q, firreg, k1_908, amortcheck_908, amorti_908, ts_908, tipo_espectro, _
+                ao_908, c_908, ta_908, tb_908, k_908, tmax_908, deltat_908, factor, vectelast_908, vecaelast_908)
             ElseIf i = 2 Then
                 tipo_espectro = "diseno"
-                subrutinas_900.Espectro_tipo_3(q_908, firreg_908, k1_908, semode_908, amorti_908, ts_908, tipo_espectro, _
-                ao_908, c_908, ta_908, tb_908, koop_908, tmax_908, deltat_908, factor_908, vectdiseno_908, vecadiseno_908)
+                subrutinas_900.Espectro_tipo_3(q_908, firreg_908, k1_908, amortcheck_908, amorti_908, ts_908, tipo_espectro, _
+                ao_908, c_908, ta_908, tb_908, k_908, tmax_908, deltat_908, factor_908, vectdiseno_908, vecadiseno_908)
             Else
 
             End If
@@ -415,19 +415,19 @@ Public Class espectrosntc17D_908
 
 
         Dim dimel_908 As Integer = vectelast_908.Count
-        Dim diddis_908 As Integer = vectdiseno_908.Count
+        Dim dimdis_908 As Integer = vectdiseno_908.Count
 
         ' Arrays are sized from the vector counts. A count of zero gives an upper bound of -1,
         ' which is an empty array.
-        Dim aae_908(dimel_908 - 1), aelast_908(dimel_908 - 1) As Double
-        Dim add_908(diddis_908 - 1), adiseno_908(diddis_908 - 1) As Double
+        Dim telast_908(dimel_908 - 1), aelast_908(dimel_908 - 1) As Double
+        Dim tdiseno_908(dimdis_908 - 1), adiseno_908(dimdis_908 - 1) As Double
 
         For i As Integer = 0 To dimel_908 - 1
             If check4_908.Checked = True Then
-                aae_908(i) = vectelast_908(i)
+                telast_908(i) = vectelast_908(i)
                 aelast_908(i) = vecaelast_908(i) / 9.81
             Else
-                aae_908(i) = vectelast_908(i)
+                telast_908(i) = vectelast_908(i)
                 If gallalia_main.unidades = "MKS" Then
                     aelast_908(i) = vecaelast_908(i)
                 Else
@@ -445,7 +445,7 @@ Public Class espectrosntc17D_908
         Next
         ' ds1_908 holds the elastic curve and ds2_908 the design curve. The labels set below
         ' follow that order.
-        ds1_908.X.CopyDataIn(aae_908)
+        ds1_908.X.CopyDataIn(telast_908)
         ds1_908.Y.CopyDataIn(aelast_908)
         ds1_908.SymbolStyle.Color = System.Drawing.Color.Orange
         ds1_908.SymbolStyle.Shape = SymbolShapeEnum.Box
@@ -454,12 +454,12 @@ Public Class espectrosntc17D_908
         ds1_908.LineStyle.Pattern = LinePatternEnum.Solid
         ds1_908.LineStyle.Thickness = 1
 
-        For i As Integer = 0 To diddis_908 - 1
+        For i As Integer = 0 To dimdis_908 - 1
             If check4_908.Checked = True Then
-                add_908(i) = vectdiseno_908(i)
+                tdiseno_908(i) = vectdiseno_908(i)
                 adiseno_908(i) = vecadiseno_908(i) / 9.81
             Else
-                add_908(i) = vectdiseno_908(i)
+                tdiseno_908(i) = vectdiseno_908(i)
                 If gallalia_main.unidades = "MKS" Then
                     adiseno_908(i) = vecadiseno_908(i)
                 Else
@@ -476,7 +476,7 @@ Public Class espectrosntc17D_908
             End If
 
         Next
-        ds2_908.X.CopyDataIn(add_908)
+        ds2_908.X.CopyDataIn(tdiseno_908)
         ds2_908.Y.CopyDataIn(adiseno_908)
         ds2_908.SymbolStyle.Color = System.Drawing.Color.DodgerBlue
         ds2_908.SymbolStyle.Shape = SymbolShapeEnum.Box
@@ -531,15 +531,15 @@ er_908:
             End If
         End If
 
-        Dim gruar_908 As Double
+        Dim factor_908 As Double
         If grupo_908 = "A1" Then
-            gruar_908 = 1.5
+            factor_908 = 1.5
         Else
             If grupo_908 = "A2" Then
-                gruar_908 = 1.3
+                factor_908 = 1.3
             Else
                 If grupo_908 = "B" Then
-                    gruar_908 = 1
+                    factor_908 = 1
 
                 Else
 
@@ -549,7 +549,7 @@ er_908:
 
         ' Writing the box fires Txtfactor_908_TextChanged, which marks available results as
         ' obsolete.
-        txtfactor_908.Text = Format(gruar_908, "###,###,##0.00")
+        txtfactor_908.Text = Format(factor_908, "###,###,##0.00")
         'End
         Exit Sub
 er_908:
@@ -775,13 +775,13 @@ er_908:
         End If
 
         'Begin
-        On Error GoTo err_125
-        Dim FILE_NAME As String
+        On Error GoTo err_908
+        Dim cadena_908 As String
         Dim sw As New StreamWriter(direc)
-        Dim carpetaa_908, carpeta_908 As String
+        Dim nombre_908, vnombre_908 As String
         Dim i_908 As Integer
-        carpetaa_908 = ""
-        carpeta_908 = ""
+        nombre_908 = ""
+        vnombre_908 = ""
 
         ' Walks backward from the fourth-to-last character, so the last four characters (the dot
         ' and the extension, as in ".spe") are skipped. It collects characters until the last
@@ -791,26 +791,26 @@ er_908:
                 Exit For
             Else
             End If
-            carpetaa_908 = carpetaa_908 & Mid(direc, Len(direc) - (i_908 + 3), 1)
+            nombre_908 = nombre_908 & Mid(direc, Len(direc) - (i_908 + 3), 1)
         Next i_908
 
         ' Reverses the collected characters to get the bare file name, so "omsis" becomes "sismo".
         ' This name is written as the second header line.
-        For i_908 = 0 To Len(carpetaa_908) - 1
-            carpeta_908 = carpeta_908 & Mid(carpetaa_908, Len(carpetaa_908) - i_908, 1)
+        For i_908 = 0 To Len(nombre_908) - 1
+            vnombre_908 = vnombre_908 & Mid(nombre_908, Len(nombre_908) - i_908, 1)
         Next i_908
-        FILE_NAME = ""
+        cadena_908 = ""
 
         ' Only the first filter, the spectrum file type, gets the four header lines. The other
         ' filters save just the data lines.
         If sfd.FilterIndex = 1 Then
 
-            FILE_NAME = FILE_NAME & "SPECTRUM" & vbCrLf
-            FILE_NAME = FILE_NAME & carpeta_908 & vbCrLf
-            FILE_NAME = FILE_NAME & "0  0  0  1" & vbCrLf
+            cadena_908 = cadena_908 & "SPECTRUM" & vbCrLf
+            cadena_908 = cadena_908 & vnombre_908 & vbCrLf
+            cadena_908 = cadena_908 & "0  0  0  1" & vbCrLf
             ' The grid always holds a header row plus one trailing blank row, so the data rows
             ' number Rows.Count - 2. Three points leave Rows.Count at 5.
-            FILE_NAME = FILE_NAME & "0  " & grid1_908.Rows.Count - 2 & vbCrLf
+            cadena_908 = cadena_908 & "0  " & grid1_908.Rows.Count - 2 & vbCrLf
 
         Else
 
@@ -819,14 +819,14 @@ er_908:
         ' Writes the grid text as shown. The saved file therefore holds whichever spectrum the
         ' selector shows, in the current units or as a/g, with the grid's number format.
         For i_908 = 1 To grid1_908.Rows.Count - 2
-            FILE_NAME = FILE_NAME & grid1_908(i_908, 0) & "  " & grid1_908(i_908, 1) & vbCrLf
+            cadena_908 = cadena_908 & grid1_908(i_908, 0) & "  " & grid1_908(i_908, 1) & vbCrLf
         Next i_908
 
-        sw.Write(FILE_NAME)
+        sw.Write(cadena_908)
         sw.Close()
         MessageBox.Show("File successfully saved!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Exit Sub
-err_125:
+err_908:
         ' Closes the writer if it was opened, whatever its last flush does.
         On Error GoTo -1
         On Error Resume Next
