@@ -20,11 +20,11 @@ Public Class vientocfe93D_902
         Dim temas As String() = C1.Win.C1Themes.C1ThemeController.GetThemes()
         ' gallalia_main.tema indexes the array returned by GetThemes, so it must fall within that
         ' array.
-        Dim a_902 As String = temas(gallalia_main.tema)
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(tabdatos_902, C1.Win.C1Themes.C1ThemeController.GetThemeByName(a_902, False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid1_902, C1.Win.C1Themes.C1ThemeController.GetThemeByName(a_902, False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid2_902, C1.Win.C1Themes.C1ThemeController.GetThemeByName(a_902, False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(C1StatusBar1, C1.Win.C1Themes.C1ThemeController.GetThemeByName(a_902, False))
+        Dim theme_902 As String = temas(gallalia_main.tema)
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(tabdatos_902, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme_902, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid1_902, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme_902, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid2_902, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme_902, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(C1StatusBar1, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme_902, False))
 
         txtres_902.ReadOnly = True
         txtres_902.AppendText("Results not available")
@@ -122,33 +122,32 @@ Public Class vientocfe93D_902
         Dim amort_902 As Double
         'Estructura
         Dim altura_902 As Double
-        Dim zg_902 As Double 'Lower altitude of the interval [m]
-        Dim alf2_902 As Double 'Upper altitude of the interval [m]
-        Dim Pb_902 As Double 'Barometric pressure at the lower altitude [mm Hg]
-        Dim tb_902 As Double 'Barometric pressure at the upper altitude [mm Hg]
+        Dim zmin_902 As Double 'Lower altitude of the interval [m]
+        Dim zmax_902 As Double 'Upper altitude of the interval [m]
+        Dim pres_zmin_902 As Double 'Barometric pressure at the lower altitude [mm Hg]
+        Dim pres_zmax_902 As Double 'Barometric pressure at the upper altitude [mm Hg]
         Dim pres_902 As Double 'Interpolated barometric pressure [mm Hg]
         Dim G_902 As Double 'Temperature / Altitude coefficient G -> 0.392*Pb/(273+t)
         Dim fc_902 As Double 'Construction size factor
-        Dim alf1_902 As Double 'Exposure exponent
+        Dim alfa_902 As Double 'Exposure exponent
         Dim zb_902 As Double 'Gradient height
-        Dim cs_902 As Double 'Exposure coefficient Frz at height z
-        Dim gp1_902 As Double 'Gust factor coefficient
+        Dim frz_902 As Double 'Exposure coefficient Frz at height z
+        Dim gcoef_902 As Double 'Gust factor coefficient
         Dim gexp_902 As Double 'Gust factor exponent
         Dim gz_902 As Double 'Gust factor g at height z
         Dim kr_902 As Double 'Roughness factor kr
         Dim alfc_902 As Double 'Exponent for factor Cα’
-        Dim root_902 As Double 'Factor Cα’
+        Dim calfa_902 As Double 'Factor Cα’
         Dim Bb_902 As Double 'Background response factor B (numeric integration)
-        Dim gb_902 As Double 'Gust factor g at height h
-        Dim csh_902 As Double 'Exposure coefficient at height h
+        Dim gh_902 As Double 'Gust factor g at height h
+        Dim frzh_902 As Double 'Exposure coefficient at height h
         Dim vrb_902 As Double 'Mean wind speed V'H
-        Dim eta_902 As Double
         Dim s_902 As Double 'Size reduction factor S
         Dim Nb_902 As Double
         Dim E_902 As Double 'Energy factor E
         Dim rbeta_902 As Double 'Load variation due to wind turbulence σ/μ
         Dim nub_902 As Double 'Upcrossing rate (Hz)
-        Dim gp2_902 As Double 'Peak factor gp
+        Dim gp_902 As Double 'Peak factor gp
         Dim fg_902 As Double 'Dynamic response factor Fg
         'Fuerza del viento
         Dim qz_902 As Double
@@ -440,40 +439,40 @@ Public Class vientocfe93D_902
 
             'Presión barométrica según la altitud
             If hm_902 <= 500 Then
-                zg_902 = 0 'm
-                alf2_902 = 500 'm
-                Pb_902 = 760 'mm Hg
-                tb_902 = 720 'mm Hg
+                zmin_902 = 0 'm
+                zmax_902 = 500 'm
+                pres_zmin_902 = 760 'mm Hg
+                pres_zmax_902 = 720 'mm Hg
             ElseIf hm_902 <= 1000 Then
-                zg_902 = 500 'm
-                alf2_902 = 1000 'm
-                Pb_902 = 720 'mm Hg
-                tb_902 = 675 'mm Hg
+                zmin_902 = 500 'm
+                zmax_902 = 1000 'm
+                pres_zmin_902 = 720 'mm Hg
+                pres_zmax_902 = 675 'mm Hg
             ElseIf hm_902 <= 1500 Then
-                zg_902 = 1000 'm
-                alf2_902 = 1500 'm
-                Pb_902 = 675 'mm Hg
-                tb_902 = 635 'mm Hg
+                zmin_902 = 1000 'm
+                zmax_902 = 1500 'm
+                pres_zmin_902 = 675 'mm Hg
+                pres_zmax_902 = 635 'mm Hg
             ElseIf hm_902 <= 2000 Then
-                zg_902 = 1500 'm
-                alf2_902 = 2000 'm
-                Pb_902 = 635 'mm Hg
-                tb_902 = 600 'mm Hg
+                zmin_902 = 1500 'm
+                zmax_902 = 2000 'm
+                pres_zmin_902 = 635 'mm Hg
+                pres_zmax_902 = 600 'mm Hg
             ElseIf hm_902 <= 2500 Then
-                zg_902 = 2000 'm
-                alf2_902 = 2500 'm
-                Pb_902 = 600 'mm Hg
-                tb_902 = 565 'mm Hg
+                zmin_902 = 2000 'm
+                zmax_902 = 2500 'm
+                pres_zmin_902 = 600 'mm Hg
+                pres_zmax_902 = 565 'mm Hg
             ElseIf hm_902 <= 3000 Then
-                zg_902 = 2500 'm
-                alf2_902 = 3000 'm
-                Pb_902 = 565 'mm Hg
-                tb_902 = 530 'mm Hg
+                zmin_902 = 2500 'm
+                zmax_902 = 3000 'm
+                pres_zmin_902 = 565 'mm Hg
+                pres_zmax_902 = 530 'mm Hg
             ElseIf hm_902 <= 3500 Then
-                zg_902 = 3000 'm
-                alf2_902 = 3500 'm
-                Pb_902 = 530 'mm Hg
-                tb_902 = 495 'mm Hg
+                zmin_902 = 3000 'm
+                zmax_902 = 3500 'm
+                pres_zmin_902 = 530 'mm Hg
+                pres_zmax_902 = 495 'mm Hg
             Else
             End If
 
@@ -483,7 +482,7 @@ Public Class vientocfe93D_902
                 ' Example: hm = 750 m falls in 500–1000 m, so pressure = (675 − 720)/500 × 250 +
                 ' 720 = 697.5 mm Hg. An hm exactly on a band limit uses the lower band, so 500 m
                 ' gives 720.
-                pres_902 = ((tb_902 - Pb_902) / (alf2_902 - zg_902)) * (hm_902 - zg_902) + Pb_902 'mm Hg
+                pres_902 = ((pres_zmax_902 - pres_zmin_902) / (zmax_902 - zmin_902)) * (hm_902 - zmin_902) + pres_zmin_902 'mm Hg
             Else
                 ' Above 3500 m no band is chosen. The pressure is held at the last table value
                 ' instead of being extrapolated.
@@ -516,11 +515,11 @@ Public Class vientocfe93D_902
             ' to "4". Reordering the combo items changes which table row is used.
             If comboterreno_902.SelectedIndex = 0 Then 'Si terreno es tipo 1 (mar o costa)
                 If clase_902 = "A" Then
-                    alf1_902 = 0.099 'Para clase A
+                    alfa_902 = 0.099 'Para clase A
                 ElseIf clase_902 = "B" Then
-                    alf1_902 = 0.101 'Para clase B
+                    alfa_902 = 0.101 'Para clase B
                 ElseIf clase_902 = "C" Then
-                    alf1_902 = 0.105 'Para clase C
+                    alfa_902 = 0.105 'Para clase C
                 Else
                 End If
                 ' zb caps Frz and the gust factors and sets the scale of every height ratio for
@@ -528,31 +527,31 @@ Public Class vientocfe93D_902
                 zb_902 = 245 ' m
             ElseIf comboterreno_902.SelectedIndex = 1 Then 'Si terreno es tipo 2 (campo abierto con pocos obstaculos)
                 If clase_902 = "A" Then
-                    alf1_902 = 0.128 'Para clase A
+                    alfa_902 = 0.128 'Para clase A
                 ElseIf clase_902 = "B" Then
-                    alf1_902 = 0.131 'Para clase B
+                    alfa_902 = 0.131 'Para clase B
                 ElseIf clase_902 = "C" Then
-                    alf1_902 = 0.138 'Para clase C
+                    alfa_902 = 0.138 'Para clase C
                 Else
                 End If
                 zb_902 = 315 'm
             ElseIf comboterreno_902.SelectedIndex = 2 Then 'Si terreno es tipo 3 (areas y bosques)
                 If clase_902 = "A" Then
-                    alf1_902 = 0.156 'Para clase A
+                    alfa_902 = 0.156 'Para clase A
                 ElseIf clase_902 = "B" Then
-                    alf1_902 = 0.16 'Para clase B
+                    alfa_902 = 0.16 'Para clase B
                 ElseIf clase_902 = "C" Then
-                    alf1_902 = 0.171 'Para clase C
+                    alfa_902 = 0.171 'Para clase C
                 Else
                 End If
                 zb_902 = 390 'm
             ElseIf comboterreno_902.SelectedIndex = 3 Then 'Si terreno es tipo 4 (areas urbanas)
                 If clase_902 = "A" Then
-                    alf1_902 = 0.17 'Para clase A
+                    alfa_902 = 0.17 'Para clase A
                 ElseIf clase_902 = "B" Then
-                    alf1_902 = 0.177 'Para clase B
+                    alfa_902 = 0.177 'Para clase B
                 ElseIf clase_902 = "C" Then
-                    alf1_902 = 0.193 'Para clase C
+                    alfa_902 = 0.193 'Para clase C
                 Else
                 End If
                 zb_902 = 455 'm
@@ -563,40 +562,40 @@ Public Class vientocfe93D_902
             ' height zb give Frz = 1.56. Example: terrain 2, class A, z = 30 m gives 1.56 ×
             ' (30/315)^0.128 ≈ 1.15.
             If altura_902 <= 10 Then
-                cs_902 = 1.56 * (10 / zb_902) ^ (alf1_902)
+                frz_902 = 1.56 * (10 / zb_902) ^ (alfa_902)
             ElseIf altura_902 < zb_902 Then
-                cs_902 = 1.56 * (altura_902 / zb_902) ^ (alf1_902)
+                frz_902 = 1.56 * (altura_902 / zb_902) ^ (alfa_902)
             Else
-                cs_902 = 1.56
+                frz_902 = 1.56
             End If
 
-            txtres_902.AppendText("Exposure coefficient Frz = " & Format(cs_902, "###,###,##0.00"))
+            txtres_902.AppendText("Exposure coefficient Frz = " & Format(frz_902, "###,###,##0.00"))
             txtres_902.AppendText(ControlChars.NewLine)
 
             If check1_902.Checked = True Then
                 If comboterreno_902.SelectedIndex = 0 Then
-                    gp1_902 = 1.224
+                    gcoef_902 = 1.224
                     gexp_902 = -0.032
                 ElseIf comboterreno_902.SelectedIndex = 1 Then
-                    gp1_902 = 1.288
+                    gcoef_902 = 1.288
                     gexp_902 = -0.054
                 ElseIf comboterreno_902.SelectedIndex = 2 Then
-                    gp1_902 = 1.369
+                    gcoef_902 = 1.369
                     gexp_902 = -0.096
                 ElseIf comboterreno_902.SelectedIndex = 3 Then
-                    gp1_902 = 1.457
+                    gcoef_902 = 1.457
                     gexp_902 = -0.151
                 Else
                 End If
                 'gust factor g
                 If altura_902 <= 10 Then
-                    ' The exponent is negative, so g falls with height and is held at gp1 from zb
+                    ' The exponent is negative, so g falls with height and is held at gcoef_902 from zb
                     ' upward.
-                    gz_902 = gp1_902 * (10 / zb_902) ^ (gexp_902)
+                    gz_902 = gcoef_902 * (10 / zb_902) ^ (gexp_902)
                 ElseIf altura_902 < zb_902 Then
-                    gz_902 = gp1_902 * (altura_902 / zb_902) ^ (gexp_902)
+                    gz_902 = gcoef_902 * (altura_902 / zb_902) ^ (gexp_902)
                 Else
-                    gz_902 = gp1_902
+                    gz_902 = gcoef_902
                 End If
                 txtres_902.AppendText("Gust factor g = " & Format(gz_902, "###,###,##0.00"))
                 txtres_902.AppendText(ControlChars.NewLine)
@@ -630,32 +629,32 @@ Public Class vientocfe93D_902
 
                 ' Same clamping as Frz, applied to the structure height h with exponent 2 × alfc.
                 If h_902 <= 10 Then
-                    root_902 = 3.46 * (ft_902 ^ 2) * (10 / zb_902) ^ (2 * alfc_902)
+                    calfa_902 = 3.46 * (ft_902 ^ 2) * (10 / zb_902) ^ (2 * alfc_902)
                 ElseIf h_902 < zb_902 Then
-                    root_902 = 3.46 * (ft_902 ^ 2) * (h_902 / zb_902) ^ (2 * alfc_902)
+                    calfa_902 = 3.46 * (ft_902 ^ 2) * (h_902 / zb_902) ^ (2 * alfc_902)
                 Else
-                    root_902 = 3.46 * (ft_902 ^ 2)
+                    calfa_902 = 3.46 * (ft_902 ^ 2)
                 End If
 
-                txtres_902.AppendText("Factor Cα’ = " & Format(root_902, "###,###,##0.00"))
+                txtres_902.AppendText("Factor Cα’ = " & Format(calfa_902, "###,###,##0.00"))
                 txtres_902.AppendText(ControlChars.NewLine)
 
 
                 'Factor de respuesta de fondo
-                Dim z_901 As Double
-                Dim m_901 As Double
-                z_901 = 0
-                m_901 = 0.1
+                Dim x_902 As Double
+                Dim dx_902 As Double
+                x_902 = 0
+                dx_902 = 0.1
                 Bb_902 = 0 'Condición inicial
-                ' Rectangle-rule sum with step m_901 = 0.1 from zero up to 914/h. The number of
+                ' Rectangle-rule sum with step dx_902 = 0.1 from zero up to 914/h. The number of
                 ' terms grows as h shrinks: h = 30 m gives an upper limit of 30.47 and about 305
                 ' terms.
-                Do Until z_901 > (914 / h_902)
-                    Bb_902 = Bb_902 + (4 / 3) * (1 / (1 + (z_901 * h_902 / 457))) *
-                    (1 / (1 + (z_901 * b_902 / 122))) *
-                    (z_901 / (1 + (z_901 ^ 2)) ^ (4 / 3)) *
-                    m_901
-                    z_901 = z_901 + m_901
+                Do Until x_902 > (914 / h_902)
+                    Bb_902 = Bb_902 + (4 / 3) * (1 / (1 + (x_902 * h_902 / 457))) *
+                    (1 / (1 + (x_902 * b_902 / 122))) *
+                    (x_902 / (1 + (x_902 ^ 2)) ^ (4 / 3)) *
+                    dx_902
+                    x_902 = x_902 + dx_902
                 Loop
 
                 txtres_902.AppendText("Background response factor B = " & Format(Bb_902, "###,###,##0.00"))
@@ -665,26 +664,25 @@ Public Class vientocfe93D_902
                 'gust factor g a la altura h
                 If h_902 <= 10 Then
                     ' Same as gz above, but at height h; it is used to derive the mean speed.
-                    gb_902 = gp1_902 * (10 / zb_902) ^ (gexp_902)
+                    gh_902 = gcoef_902 * (10 / zb_902) ^ (gexp_902)
                 ElseIf h_902 < zb_902 Then
-                    gb_902 = gp1_902 * (h_902 / zb_902) ^ (gexp_902)
+                    gh_902 = gcoef_902 * (h_902 / zb_902) ^ (gexp_902)
                 Else
-                    gb_902 = gp1_902
+                    gh_902 = gcoef_902
                 End If
 
                 'Velocidad media V'H
                 If h_902 <= 10 Then
-                    csh_902 = 1.56 * (10 / zb_902) ^ (alf1_902)
+                    frzh_902 = 1.56 * (10 / zb_902) ^ (alfa_902)
                 ElseIf h_902 < zb_902 Then
-                    csh_902 = 1.56 * (h_902 / zb_902) ^ (alf1_902)
+                    frzh_902 = 1.56 * (h_902 / zb_902) ^ (alfa_902)
                 Else
-                    csh_902 = 1.56
+                    frzh_902 = 1.56
                 End If
-                eta_902 = ft_902 * 1 * csh_902 * veld_902
                 ' Dividing the gust speed FT·Frz(h)·VR by the gust factor at h gives the mean
                 ' speed. It stays in km/hr because S and N below use it with f1 in Hz; only the
                 ' printed value is converted.
-                vrb_902 = (1 / gb_902) * eta_902
+                vrb_902 = (1 / gh_902) * (ft_902 * 1 * frzh_902 * veld_902)
                 If gallalia_main.unidades = "MKS" Then
                     txtres_902.AppendText("Mean wind speed V'H [km/hr] = " & Format(vrb_902, "###,###,##0.00"))
                     txtres_902.AppendText(ControlChars.NewLine)
@@ -712,21 +710,21 @@ Public Class vientocfe93D_902
 
                 ' amort_902 divides the resonant part here, which is why validation rejects a
                 ' damping ratio of zero.
-                rbeta_902 = Math.Sqrt((kr_902 / root_902) * ((Bb_902) + (s_902 * E_902 / amort_902)))
+                rbeta_902 = Math.Sqrt((kr_902 / calfa_902) * ((Bb_902) + (s_902 * E_902 / amort_902)))
                 txtres_902.AppendText("Load variation due to wind turbulence σ/μ = " & Format(rbeta_902, "###,###,##0.00"))
                 txtres_902.AppendText(ControlChars.NewLine)
 
-                'numeric values gp2, nub_902
+                'numeric values gp_902, nub_902
                 nub_902 = f1_902 * Math.Sqrt((s_902 * E_902) / (s_902 * E_902 + (amort_902 * Bb_902)))
                 ' With nub in Hz, 3600 × nub counts upcrossings over 3600 s. If that product is
                 ' below 1, the logarithm is negative and the square root yields NaN.
-                gp2_902 = Math.Sqrt(2 * Math.Log(3600 * nub_902)) + (0.577 / Math.Sqrt(2 * Math.Log(3600 * nub_902)))
-                txtres_902.AppendText("Peak factor gp = " & Format(gp2_902, "###,###,##0.00"))
+                gp_902 = Math.Sqrt(2 * Math.Log(3600 * nub_902)) + (0.577 / Math.Sqrt(2 * Math.Log(3600 * nub_902)))
+                txtres_902.AppendText("Peak factor gp = " & Format(gp_902, "###,###,##0.00"))
                 txtres_902.AppendText(ControlChars.NewLine)
 
                 ' Fg divides by g² at the segment height z, while gp and σ/μ come from the whole
                 ' structure at height h.
-                fg_902 = (1 / (gz_902 ^ 2)) * (1 + (gp2_902 * rbeta_902))
+                fg_902 = (1 / (gz_902 ^ 2)) * (1 + (gp_902 * rbeta_902))
                 txtres_902.AppendText("Dynamic response factor Fg = " & Format(fg_902, "###,###,##0.00"))
                 txtres_902.AppendText(ControlChars.NewLine)
 
@@ -738,7 +736,7 @@ Public Class vientocfe93D_902
             ' Every input here is metric, with VR in km/hr, so qz comes out in kg/m2. Other unit
             ' systems only divide at display time. Example: G = 1, FT = Fc = Frz = 1 and VR = 100
             ' km/hr give 0.0048 × 100² = 48 kg/m2, shown as 9.83 lb/ft2 or 470.7 Pa.
-            qz_902 = fg_902 * 0.0048 * G_902 * ((ft_902 * fc_902 * cs_902 * veld_902) ^ 2) 'definida en kg/m2
+            qz_902 = fg_902 * 0.0048 * G_902 * ((ft_902 * fc_902 * frz_902 * veld_902) ^ 2) 'definida en kg/m2
             If gallalia_main.unidades = "MKS" Then
                 txtres_902.AppendText("Velocity pressure qz [kg/m2] = " & Format(qz_902, "###,###,##0.00"))
                 txtres_902.AppendText(ControlChars.NewLine)
@@ -1159,15 +1157,15 @@ L0:
         sfd_902.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
         sfd_902.OverwritePrompt = True
         sfd_902.CheckFileExists = False
-        Dim f_902 As String
+        Dim nombrefich_902 As String
         If sfd_902.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            f_902 = sfd_902.FileName()
+            nombrefich_902 = sfd_902.FileName()
         Else
             Exit Sub
         End If
 
         On Error GoTo L0
-        Dim FLE As StreamWriter = New StreamWriter(f_902)
+        Dim archivo_902 As StreamWriter = New StreamWriter(nombrefich_902)
         Dim texto_902 As String
         texto_902 = ""
         ' Writes the profile in display units, one line per segment with z and qz separated by two
@@ -1175,15 +1173,15 @@ L0:
         For i = 1 To grid2_902.Rows.Count - 2
             texto_902 = texto_902 & grid2_902(i, 0) & "  " & grid2_902(i, 1) & ControlChars.NewLine
         Next i
-        FLE.Write(texto_902)
-        FLE.Close()
+        archivo_902.Write(texto_902)
+        archivo_902.Close()
         MessageBox.Show("File successfully saved!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Exit Sub
 L0:
         ' Closes the writer if it was opened, whatever its last flush does.
         On Error GoTo -1
         On Error Resume Next
-        FLE.Close()
+        archivo_902.Close()
         MessageBox.Show("File error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub

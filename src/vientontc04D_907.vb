@@ -41,10 +41,10 @@ Public Class vientontc04D_907
         Dim temas As String()
         temas = C1.Win.C1Themes.C1ThemeController.GetThemes
         ' gallalia_main.tema is used as an index into the GetThemes array.
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(tabdatos_907, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(CType(gallalia_main.tema, Integer)), False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid1_907, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(CType(gallalia_main.tema, Integer)), False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid2_907, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(CType(gallalia_main.tema, Integer)), False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(C1StatusBar1, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(CType(gallalia_main.tema, Integer)), False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(tabdatos_907, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(gallalia_main.tema), False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid1_907, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(gallalia_main.tema), False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid2_907, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(gallalia_main.tema), False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(C1StatusBar1, C1.Win.C1Themes.C1ThemeController.GetThemeByName(temas(gallalia_main.tema), False))
 
         '' Opciones del formulario.
         txtres_907.ReadOnly = True
@@ -163,20 +163,20 @@ Public Class vientontc04D_907
 
 
         '' Perfiles
-        Dim velr_907 As Double
-        Dim zrug_907 As Double
+        Dim falfa_907 As Double
+        Dim altura_907 As Double
         Dim alfa_907 As Double
         Dim lt_907 As Double
 
         Dim bt_907 As Double
-        Dim ct_907 As Double
-        Dim ctexp_907 As Double
-        Dim vel_revol_907 As Double
+        Dim ftr_907 As Double
+        Dim ceexp_907 As Double
+        Dim vel_h_907 As Double
         Dim resp_back_907 As Double
         Dim resp_int_907 As Double
         Dim factorsize_907 As Double
         Dim resp_res_907 As Double
-        Dim factorpico_907 As Double
+        Dim ce_907 As Double
         Dim factordin_907 As Double
         Dim pres_vel_907 As Double
         '' Variables adicionales para calcular el gráfico (z - qz).
@@ -446,11 +446,11 @@ Public Class vientontc04D_907
         For i1_907 = 1 To grid1_907.Rows.Count - 2 '' grid1_907.Rows.Count: Número de filas del grid1
 
             If gallalia_main.unidades = "MKS" Then
-                txtres_907.AppendText("--- S E G M E N T " & CStr(i1_907) & ", z [m] = " & grid1_907(i1_907, 1) & " ---")
+                txtres_907.AppendText("--- S E G M E N T " & i1_907 & ", z [m] = " & grid1_907(i1_907, 1) & " ---")
             ElseIf gallalia_main.unidades = "US" Then
-                txtres_907.AppendText("--- S E G M E N T " & CStr(i1_907) & ", z [ft] = " & grid1_907(i1_907, 1) & " ---")
+                txtres_907.AppendText("--- S E G M E N T " & i1_907 & ", z [ft] = " & grid1_907(i1_907, 1) & " ---")
             ElseIf gallalia_main.unidades = "SI" Then
-                txtres_907.AppendText("--- S E G M E N T " & CStr(i1_907) & ", z [m] = " & grid1_907(i1_907, 1) & " ---")
+                txtres_907.AppendText("--- S E G M E N T " & i1_907 & ", z [m] = " & grid1_907(i1_907, 1) & " ---")
             Else
             End If
 
@@ -458,82 +458,82 @@ Public Class vientontc04D_907
             txtres_907.AppendText(ControlChars.NewLine)
 
             If gallalia_main.unidades = "MKS" Then
-                zrug_907 = CDbl(grid1_907(i1_907, 1))
+                altura_907 = CDbl(grid1_907(i1_907, 1))
             ElseIf gallalia_main.unidades = "US" Then
                 ' Heights typed in ft are converted to metres here because Fα, lt and the dynamic
                 ' formulas work in metres. The grid shows them converted back.
-                zrug_907 = CDbl(grid1_907(i1_907, 1) * 0.3048)
+                altura_907 = CDbl(grid1_907(i1_907, 1) * 0.3048)
             ElseIf gallalia_main.unidades = "SI" Then
-                zrug_907 = CDbl(grid1_907(i1_907, 1) * 1.0)
+                altura_907 = CDbl(grid1_907(i1_907, 1) * 1.0)
             Else
             End If
 
             ' FTR is looked up by terrain index and then roughness index. R1 gives 1.0 for every
-            ' terrain type. If no branch matches, ct_907 keeps its previous value.
+            ' terrain type. If no branch matches, ftr_907 keeps its previous value.
             If comboterreno_907.SelectedIndex = 0 Then
                 If comborugosidad_907.SelectedIndex = 0 Then
-                    ct_907 = 1
+                    ftr_907 = 1
                 ElseIf comborugosidad_907.SelectedIndex = 1 Then
-                    ct_907 = 0.8
+                    ftr_907 = 0.8
                 ElseIf comborugosidad_907.SelectedIndex = 2 Then
-                    ct_907 = 0.7
+                    ftr_907 = 0.7
                 ElseIf comborugosidad_907.SelectedIndex = 3 Then
-                    ct_907 = 0.66
+                    ftr_907 = 0.66
                 Else
                 End If
 
             ElseIf comboterreno_907.SelectedIndex = 1 Then
                 If comborugosidad_907.SelectedIndex = 0 Then
-                    ct_907 = 1
+                    ftr_907 = 1
                 ElseIf comborugosidad_907.SelectedIndex = 1 Then
-                    ct_907 = 0.9
+                    ftr_907 = 0.9
                 ElseIf comborugosidad_907.SelectedIndex = 2 Then
-                    ct_907 = 0.79
+                    ftr_907 = 0.79
                 ElseIf comborugosidad_907.SelectedIndex = 3 Then
-                    ct_907 = 0.74
+                    ftr_907 = 0.74
                 Else
                 End If
 
             ElseIf comboterreno_907.SelectedIndex = 2 Then
                 If comborugosidad_907.SelectedIndex = 0 Then
-                    ct_907 = 1
+                    ftr_907 = 1
                 ElseIf comborugosidad_907.SelectedIndex = 1 Then
-                    ct_907 = 1
+                    ftr_907 = 1
                 ElseIf comborugosidad_907.SelectedIndex = 2 Then
-                    ct_907 = 0.88
+                    ftr_907 = 0.88
                 ElseIf comborugosidad_907.SelectedIndex = 3 Then
-                    ct_907 = 0.82
+                    ftr_907 = 0.82
                 Else
                 End If
 
             ElseIf comboterreno_907.SelectedIndex = 3 Then
                 If comborugosidad_907.SelectedIndex = 0 Then
-                    ct_907 = 1
+                    ftr_907 = 1
                 ElseIf comborugosidad_907.SelectedIndex = 1 Then
-                    ct_907 = 1.1
+                    ftr_907 = 1.1
                 ElseIf comborugosidad_907.SelectedIndex = 2 Then
-                    ct_907 = 0.97
+                    ftr_907 = 0.97
                 ElseIf comborugosidad_907.SelectedIndex = 3 Then
-                    ct_907 = 0.9
+                    ftr_907 = 0.9
                 Else
                 End If
 
             ElseIf comboterreno_907.SelectedIndex = 4 Then
                 If comborugosidad_907.SelectedIndex = 0 Then
-                    ct_907 = 1
+                    ftr_907 = 1
                 ElseIf comborugosidad_907.SelectedIndex = 1 Then
-                    ct_907 = 1.2
+                    ftr_907 = 1.2
                 ElseIf comborugosidad_907.SelectedIndex = 2 Then
-                    ct_907 = 1.06
+                    ftr_907 = 1.06
                 ElseIf comborugosidad_907.SelectedIndex = 3 Then
-                    ct_907 = 0.98
+                    ftr_907 = 0.98
                 Else
                 End If
 
             Else
             End If
 
-            txtres_907.AppendText("Topography / Roughness factor FTR = " & Format(ct_907, "###,###,##0.00"))
+            txtres_907.AppendText("Topography / Roughness factor FTR = " & Format(ftr_907, "###,###,##0.00"))
             txtres_907.AppendText(ControlChars.NewLine)
 
             ' α and the cap height lt depend only on roughness, and lt is in metres.
@@ -554,16 +554,16 @@ Public Class vientontc04D_907
 
             ' Fα stays 1 up to 10 m, then grows as (z/10)^α, and is capped at z = lt. For example,
             ' R2 at z = 40 m gives 4^0.128 = 1.19. At any z ≥ 315 m it stays at 31.5^0.128.
-            If zrug_907 <= 10 Then
-                velr_907 = 1
+            If altura_907 <= 10 Then
+                falfa_907 = 1
             Else
-                If zrug_907 < lt_907 Then
-                    velr_907 = Math.Pow(zrug_907 / 10.0, alfa_907)
+                If altura_907 < lt_907 Then
+                    falfa_907 = Math.Pow(altura_907 / 10.0, alfa_907)
                 Else
-                    velr_907 = Math.Pow(lt_907 / 10.0, alfa_907)
+                    falfa_907 = Math.Pow(lt_907 / 10.0, alfa_907)
                 End If
             End If
-            txtres_907.AppendText("Exposure coefficient Fα = " & Format(velr_907, "###,###,##0.00"))
+            txtres_907.AppendText("Exposure coefficient Fα = " & Format(falfa_907, "###,###,##0.00"))
             txtres_907.AppendText(ControlChars.NewLine)
 
 
@@ -618,26 +618,26 @@ Public Class vientontc04D_907
             If check2_907.Checked = True Then
 
                 '' Respuesta del fondo
-                Dim lconstant_907 As Double
-                Dim dxconstant_907 As Double
-                Dim ztildeconstant_907 As Double
+                Dim x_907 As Double
+                Dim dx_907 As Double
+                Dim ztilde_907 As Double
 
-                lconstant_907 = 0
-                dxconstant_907 = 0.1
-                ztildeconstant_907 = 0
+                x_907 = 0
+                dx_907 = 0.1
+                ztilde_907 = 0
                 ''''''''''''''''''''''''''''''''''''''''
-                While lconstant_907 <= 914 / h_907
-                    ztildeconstant_907 = ztildeconstant_907 + _
-                                         4 / 3 * (1 / (1 + lconstant_907 * h_907 / 457)) * _
-                                         (1 / (1 + lconstant_907 * dimenb_907 / 122)) * _
-                                         (lconstant_907 / (1 + lconstant_907 ^ 2) ^ (4 / 3)) * dxconstant_907
+                While x_907 <= 914 / h_907
+                    ztilde_907 = ztilde_907 + _
+                                         4 / 3 * (1 / (1 + x_907 * h_907 / 457)) * _
+                                         (1 / (1 + x_907 * dimenb_907 / 122)) * _
+                                         (x_907 / (1 + x_907 ^ 2) ^ (4 / 3)) * dx_907
                     ''(ztilde es un valor auxiliar que nos representará el factor B en la fórmula)
-                    lconstant_907 = lconstant_907 + dxconstant_907
+                    x_907 = x_907 + dx_907
                 End While
 
                 ' None of the dynamic factors depend on the segment height z. G is therefore
                 ' identical for all segments, and only FTR·Fα varies along the profile.
-                resp_back_907 = ztildeconstant_907 ''Es el valor final que corresponde al factor B.
+                resp_back_907 = ztilde_907 ''Es el valor final que corresponde al factor B.
 
                 txtres_907.AppendText("Background response factor B = " & Format(resp_back_907, "###,###,##0.00"))
                 txtres_907.AppendText(ControlChars.NewLine)
@@ -658,86 +658,83 @@ Public Class vientontc04D_907
 
                 If comborugosidad_907.SelectedIndex = 0 Then
                     bt_907 = 10
-                    ctexp_907 = 0.18
+                    ceexp_907 = 0.18
                 ElseIf comborugosidad_907.SelectedIndex = 1 Then
                     bt_907 = 10
-                    ctexp_907 = 0.28
+                    ceexp_907 = 0.28
                 ElseIf comborugosidad_907.SelectedIndex = 2 Then
                     bt_907 = 20
-                    ctexp_907 = 0.5
+                    ceexp_907 = 0.5
                 ElseIf comborugosidad_907.SelectedIndex = 3 Then
                     bt_907 = 33
-                    ctexp_907 = 0.72
+                    ceexp_907 = 0.72
                 Else
                 End If
 
                 ' For example, R1 with h = 50 m gives Ce = (50/10)^0.18 = 1.34.
-                factorpico_907 = Math.Pow(h_907 / bt_907, ctexp_907)
-                txtres_907.AppendText("Factor Ce = " & Format(factorpico_907, "###,###,##0.00"))
+                ce_907 = Math.Pow(h_907 / bt_907, ceexp_907)
+                txtres_907.AppendText("Factor Ce = " & Format(ce_907, "###,###,##0.00"))
                 txtres_907.AppendText(ControlChars.NewLine)
 
                 ' This needs vel_est_907 in m/s for the current segment. The dynamic block
                 ' therefore has to stay after the default-speed assignment above.
-                vel_revol_907 = vel_est_907 * Math.Sqrt(resp_res_907 * factorpico_907)
+                vel_h_907 = vel_est_907 * Math.Sqrt(resp_res_907 * ce_907)
 
                 If gallalia_main.unidades = "MKS" Then
 
-                    txtres_907.AppendText("Design wind speed VH [km/hr] = " & Format(vel_revol_907 * 3.6, "###,###,##0.00"))
+                    txtres_907.AppendText("Design wind speed VH [km/hr] = " & Format(vel_h_907 * 3.6, "###,###,##0.00"))
                     txtres_907.AppendText(ControlChars.NewLine)
 
                 ElseIf gallalia_main.unidades = "US" Then
 
-                    txtres_907.AppendText("Design wind speed VH [mph] = " & Format(vel_revol_907 * 2.23694, "###,###,##0.00"))
+                    txtres_907.AppendText("Design wind speed VH [mph] = " & Format(vel_h_907 * 2.23694, "###,###,##0.00"))
                     txtres_907.AppendText(ControlChars.NewLine)
 
                 ElseIf gallalia_main.unidades = "SI" Then
 
-                    txtres_907.AppendText("Design wind speed VH [m/s] = " & Format(vel_revol_907, "###,###,##0.00"))
+                    txtres_907.AppendText("Design wind speed VH [m/s] = " & Format(vel_h_907, "###,###,##0.00"))
                     txtres_907.AppendText(ControlChars.NewLine)
 
                 Else
                 End If
 
-                factorsize_907 = (Math.PI / 3) * (1 / (1 + 8 * f1_907 * h_907 / (3 * vel_revol_907))) * (1 / (1 + 10 * f1_907 * dimenb_907 / vel_revol_907))
+                factorsize_907 = (Math.PI / 3) * (1 / (1 + 8 * f1_907 * h_907 / (3 * vel_h_907))) * (1 / (1 + 10 * f1_907 * dimenb_907 / vel_h_907))
                 txtres_907.AppendText("Size reduction factor S = " & Format(factorsize_907, "###,###,##0.000"))
                 txtres_907.AppendText(ControlChars.NewLine)
 
-                Dim nconstant_907 As Double
+                Dim Nb_907 As Double
                 ' For example, f1 = 1 Hz and VH = 30 m/s give N = 40.67, and then F ≈ 1654 /
                 ' 1655^(4/3) ≈ 0.084.
-                nconstant_907 = 1220 * f1_907 / vel_revol_907
+                Nb_907 = 1220 * f1_907 / vel_h_907
 
-                resp_int_907 = (Math.Pow(nconstant_907, 2)) / (Math.Pow((1 + Math.Pow(nconstant_907, 2)), (4 / 3)))
+                resp_int_907 = (Math.Pow(Nb_907, 2)) / (Math.Pow((1 + Math.Pow(Nb_907, 2)), (4 / 3)))
                 txtres_907.AppendText("Energy factor F = " & Format(resp_int_907, "###,###,##0.000"))
                 txtres_907.AppendText(ControlChars.NewLine)
 
-                Dim xinf907 As Double
+                Dim nub_907 As Double
 
-                xinf907 = f1_907 * Math.Sqrt((factorsize_907 * resp_int_907) / (factorsize_907 * resp_int_907 + amort_907 * resp_back_907))
+                nub_907 = f1_907 * Math.Sqrt((factorsize_907 * resp_int_907) / (factorsize_907 * resp_int_907 + amort_907 * resp_back_907))
 
-                Dim gp907 As Double
+                Dim gp_907 As Double
                 ' For example, ν = 0.5 Hz gives ln(1800) = 7.50 and g = (3.872 + 0.150) × 0.4348 ≈
                 ' 1.75. When 3600·ν ≤ 1 the logarithm is not positive and Math.Sqrt returns NaN,
                 ' which the 1.48 floor below also replaces.
-                gp907 = (Math.Sqrt(2 * Math.Log(3600 * xinf907)) + 0.58 / Math.Sqrt(2 * Math.Log(3600 * xinf907))) * 0.4347826086956522
+                gp_907 = (Math.Sqrt(2 * Math.Log(3600 * nub_907)) + 0.58 / Math.Sqrt(2 * Math.Log(3600 * nub_907))) * 0.4347826086956522
 
-                If gp907 < 1.48 Or Double.IsNaN(gp907) Then
-                    gp907 = 1.48
+                If gp_907 < 1.48 Or Double.IsNaN(gp_907) Then
+                    gp_907 = 1.48
                 End If
 
-                txtres_907.AppendText("Peak factor g = " & Format(gp907, "###,###,##0.00"))
+                txtres_907.AppendText("Peak factor g = " & Format(gp_907, "###,###,##0.00"))
                 txtres_907.AppendText(ControlChars.NewLine)
 
-                Dim csm866d As Double
-
                 ' ζ divides here. That is why the damping check rejects zero.
-                csm866d = 0.43 + gp907 * Math.Sqrt(resp_res_907 / factorpico_907 * (resp_back_907 + factorsize_907 * resp_int_907 / amort_907))
+                factordin_907 = 0.43 + gp_907 * Math.Sqrt(resp_res_907 / ce_907 * (resp_back_907 + factorsize_907 * resp_int_907 / amort_907))
 
-                If csm866d < 1 Then
-                    csm866d = 1
+                If factordin_907 < 1 Then
+                    factordin_907 = 1
                 End If
 
-                factordin_907 = csm866d
                 txtres_907.AppendText("Dynamic amplification factor G = " & Format(factordin_907, "###,###,##0.00"))
                 txtres_907.AppendText(ControlChars.NewLine)
 
@@ -752,7 +749,7 @@ Public Class vientontc04D_907
             ' qz in kg/m2 with the speed in m/s. For example, with G = 1, FTR = 1, Fα = 1 and VR =
             ' 39 m/s, qz = 0.048 × 39² = 73.01 kg/m2. It is computed in MKS and only converted
             ' when displayed.
-            pres_vel_907 = factordin_907 * 0.048 * (ct_907 * velr_907 * vel_est_907) ^ 2
+            pres_vel_907 = factordin_907 * 0.048 * (ftr_907 * falfa_907 * vel_est_907) ^ 2
 
             If gallalia_main.unidades = "MKS" Then
                 txtres_907.AppendText("Velocity pressure qz [kg/m2] = " & Format(pres_vel_907, "###,###,##0.00"))
@@ -772,13 +769,13 @@ Public Class vientontc04D_907
             End If
 
             If gallalia_main.unidades = "MKS" Then
-                grid2_907(i1_907, 0) = Format(zrug_907, "###,###,##0.00")
+                grid2_907(i1_907, 0) = Format(altura_907, "###,###,##0.00")
                 grid2_907(i1_907, 1) = Format(pres_vel_907, "###,###,##0.00")
             ElseIf gallalia_main.unidades = "US" Then
-                grid2_907(i1_907, 0) = Format(zrug_907 / 0.3048, "###,###,##0.00")
+                grid2_907(i1_907, 0) = Format(altura_907 / 0.3048, "###,###,##0.00")
                 grid2_907(i1_907, 1) = Format(pres_vel_907 / 4.88243, "###,###,##0.00")
             ElseIf gallalia_main.unidades = "SI" Then
-                grid2_907(i1_907, 0) = Format(zrug_907 / 1.0, "###,###,##0.00")
+                grid2_907(i1_907, 0) = Format(altura_907 / 1.0, "###,###,##0.00")
                 grid2_907(i1_907, 1) = Format(pres_vel_907 / 0.101972, "###,###,##0.00")
             Else
             End If
@@ -792,14 +789,14 @@ Public Class vientontc04D_907
 
         '' Estableciendo arrays del grid para añadir al gráfico.
 
-        Dim iargrid907 As Integer
+        Dim count_907 As Integer
         ' This is the number of filled result rows. It is zero when there were no segments, and
         ' the arrays below are then empty.
-        iargrid907 = grid2_907.Rows.Count - 2
-        Dim varX_907(iargrid907 - 1) As Double   '' Array de la variable x (valores x).
-        Dim varY_907(iargrid907 - 1) As Double   '' Array de la variable y (valores y).
+        count_907 = grid2_907.Rows.Count - 2
+        Dim varX_907(count_907 - 1) As Double   '' Array de la variable x (valores x).
+        Dim varY_907(count_907 - 1) As Double   '' Array de la variable y (valores y).
 
-        For j1_907 = 0 To iargrid907 - 1
+        For j1_907 = 0 To count_907 - 1
 
             ' X is the pressure and Y is the height, both read back from the formatted grid text.
             ' The chart therefore plots values in display units, rounded to two decimals.
