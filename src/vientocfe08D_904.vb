@@ -30,12 +30,12 @@ Public Class vientocfe08D_904
         temas = C1.Win.C1Themes.C1ThemeController.GetThemes()
         ' gallalia_main.tema is used as an index into the installed theme list; an out-of-range value
         ' throws.
-        Dim thm As String = temas(gallalia_main.tema)
+        Dim theme As String = temas(gallalia_main.tema)
 
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(tabdatos_904, C1.Win.C1Themes.C1ThemeController.GetThemeByName(thm, False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid1_904, C1.Win.C1Themes.C1ThemeController.GetThemeByName(thm, False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid2_904, C1.Win.C1Themes.C1ThemeController.GetThemeByName(thm, False))
-        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(C1StatusBar1, C1.Win.C1Themes.C1ThemeController.GetThemeByName(thm, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(tabdatos_904, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid1_904, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(grid2_904, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme, False))
+        C1.Win.C1Themes.C1ThemeController.ApplyThemeToObject(C1StatusBar1, C1.Win.C1Themes.C1ThemeController.GetThemeByName(theme, False))
 
         txtres_904.ReadOnly = True
         txtres_904.AppendText("Results not available")
@@ -116,7 +116,7 @@ Public Class vientocfe08D_904
     Private Sub Btncalc_904_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncalc_904.Click
         'Variables
         Dim hm As Double  'Altitude
-        Dim zp As Double  'Conversion: Altitude
+        Dim z As Double  'Segment height z [m]
         Dim tao As Double  'Ambient temp.
         Dim terreno_s As String  'Selected terrain type
         Dim ft As Double  'Topographic factor
@@ -130,27 +130,27 @@ Public Class vientocfe08D_904
         Dim GG As Double  'Temperature - Altitude coefficient
         Dim zmin As Double  'zmin
         Dim zmax As Double  'zmax
-        Dim Gmin As Double  'G value at zmin
-        Dim Gmax As Double  'G value at zmax
-        Dim G As Double  'G value at zm
+        Dim pres_zmin As Double  'Barometric pressure at zmin [mm Hg]
+        Dim pres_zmax As Double  'Barometric pressure at zmax [mm Hg]
+        Dim pres As Double  'Interpolated barometric pressure [mm Hg]
 
         Dim zprima As Double  'zprima
         Dim alpha As Double  'Exponent alpha 
         Dim kr As Double  'Exposure factor kr
-        Dim FrzztotalMKS As Double  'Exposure coefficient Frz [zposition]
+        Dim Frz As Double  'Exposure coefficient Frz [zposition]
         Dim Lzs As Double  'Length scale of turbulence
-        Dim delta As Double  'Background response factor 
+        Dim B2 As Double  'Background response factor 
         Dim al As Double  ' Factor alpha hat
         Dim cup As Double  ' Factor c hat up
         Dim alphap As Double  'Exponent of F'rz and Iv
-        Dim F1p As Double  'F'1zs
-        Dim V1p As Double  'V'D(zs) mean wind speed [m/s]
+        Dim Frz_ As Double  'F'rz at zs
+        Dim VD_ As Double  'V'D(zs) mean wind speed [m/s]
         Dim etah As Double  'Reduced frequency etah
         Dim Rh As Double  'Aerodynamic admittance function Rh
         Dim etab As Double  'Reduced frequency etab
         Dim Rb As Double  'Aerodynamic admittance function Rb
         Dim etaL As Double  'Reduced frequency etaL
-        Dim F As Double  'Wind power density SL
+        Dim SL As Double  'Wind power density SL
         Dim RR As Double  'Resonant response factor
         Dim Iv As Double  'Intensity of turbulence
         Dim kp As Double  'Peak factor kp
@@ -203,9 +203,9 @@ Public Class vientocfe08D_904
         Me.RibbonButton1.SmallImage = My.Resources.Resource1.results_white
         Me.RibbonLabel1.Text = "Results: Not available"
 
-        ' Any failed conversion of input text to Double from here on jumps to T904 as a data entry
-        ' error.
-        On Error GoTo T904
+        ' Any failed conversion of input text to Double from here on jumps to errordatos as a data
+        ' entry error.
+        On Error GoTo errordatos
 
         ' Red marks an empty field and GreenYellow marks an out-of-range value. Both send the user
         ' back to the Parameters tab.
@@ -417,7 +417,7 @@ Public Class vientocfe08D_904
         End If
 
         'Cálculos
-        On Error GoTo T07cfe8
+        On Error GoTo errorprograma
 
         ' The timer only advances the progress bar by 10 per tick until it reaches Maximum.
         Timer1.Enabled = True
@@ -453,11 +453,11 @@ Public Class vientocfe08D_904
             Me.txtres_904.AppendText(vbCrLf)
 
             If gallalia_main.unidades = "MKS" Then
-                zp = grid1_904(ii, 1)
+                z = grid1_904(ii, 1)
             ElseIf gallalia_main.unidades = "US" Then
-                zp = grid1_904(ii, 1) * 0.3048
+                z = grid1_904(ii, 1) * 0.3048
             ElseIf gallalia_main.unidades = "SI" Then
-                zp = grid1_904(ii, 1) * 1
+                z = grid1_904(ii, 1) * 1
             Else
             End If
 
@@ -466,53 +466,53 @@ Public Class vientocfe08D_904
             If hm <= 500 Then
                 zmin = 0
                 zmax = 500
-                Gmin = 760
-                Gmax = 720
+                pres_zmin = 760
+                pres_zmax = 720
             ElseIf hm <= 1000 Then
                 zmin = 500
                 zmax = 1000
-                Gmin = 720
-                Gmax = 675
+                pres_zmin = 720
+                pres_zmax = 675
             ElseIf hm <= 1500 Then
                 zmin = 1000
                 zmax = 1500
-                Gmin = 675
-                Gmax = 635
+                pres_zmin = 675
+                pres_zmax = 635
             ElseIf hm <= 2000 Then
                 zmin = 1500
                 zmax = 2000
-                Gmin = 635
-                Gmax = 600
+                pres_zmin = 635
+                pres_zmax = 600
             ElseIf hm <= 2500 Then
                 zmin = 2000
                 zmax = 2500
-                Gmin = 600
-                Gmax = 565
+                pres_zmin = 600
+                pres_zmax = 565
             ElseIf hm <= 3000 Then
                 zmin = 2500
                 zmax = 3000
-                Gmin = 565
-                Gmax = 530
+                pres_zmin = 565
+                pres_zmax = 530
             ElseIf hm <= 3500 Then
                 zmin = 3000
                 zmax = 3500
-                Gmin = 530
-                Gmax = 495
+                pres_zmin = 530
+                pres_zmax = 495
             Else
 
             End If
 
             ' This is linear interpolation inside the 500 m band. Example: hm = 750 falls in the
-            ' 500–1000 band, so G = 720 + (675 - 720) / 500 * 250 = 697.5.
+            ' 500–1000 band, so pres = 720 + (675 - 720) / 500 * 250 = 697.5.
             If hm <= 3500 Then
-                G = (Gmax - Gmin) / (zmax - zmin) * (hm - zmin) + Gmin
+                pres = (pres_zmax - pres_zmin) / (zmax - zmin) * (hm - zmin) + pres_zmin
             Else
-                ' Above 3500 m no band is chosen and G stays fixed at 495.
-                G = 495
+                ' Above 3500 m no band is chosen and pres stays fixed at 495.
+                pres = 495
             End If
 
-            ' Example: G = 697.5 and τ = 20 °C give 0.392 * 697.5 / 293 ≈ 0.933.
-            GG = 0.392 * G / (273 + tao)
+            ' Example: pres = 697.5 and τ = 20 °C give 0.392 * 697.5 / 293 ≈ 0.933.
+            GG = 0.392 * pres / (273 + tao)
             Me.txtres_904.AppendText("Temperature / Altitude coefficient G = " & Format(GG, "###,###,##0.00"))
             Me.txtres_904.AppendText(vbCrLf)
 
@@ -538,23 +538,23 @@ Public Class vientocfe08D_904
             End If
             ' Frz stays at kr up to 10 m and is capped at its zprima value above zprima. Terrain 2
             ' example at z = 30 m: 1.0 * 3^0.128 ≈ 1.151.
-            If zp <= 10 Then
-                FrzztotalMKS = kr
+            If z <= 10 Then
+                Frz = kr
             Else
-                If zp < zprima Then
-                    FrzztotalMKS = kr * (zp / 10) ^ alpha
+                If z < zprima Then
+                    Frz = kr * (z / 10) ^ alpha
                 Else
-                    FrzztotalMKS = kr * (zprima / 10) ^ alpha
+                    Frz = kr * (zprima / 10) ^ alpha
                 End If
             End If
-            Me.txtres_904.AppendText("Exposure coefficient Frz = " & Format(FrzztotalMKS, "###,###,##0.00"))
+            Me.txtres_904.AppendText("Exposure coefficient Frz = " & Format(Frz, "###,###,##0.00"))
             Me.txtres_904.AppendText(vbCrLf)
 
             If check2_904.Checked = True Then
                 If comboterreno_904.SelectedIndex = 0 Then
                     ' zmin is overwritten here with the terrain minimum height. This is safe
-                    ' because the altitude band value was already used at 1237 and is reassigned
-                    ' at the top of the next segment. Moving the G step after this block would
+                    ' because the altitude band value was already used above and is reassigned
+                    ' at the top of the next segment. Moving the pressure step after this block would
                     ' break it.
                     zmin = 1
                     al = 0.44
@@ -592,8 +592,8 @@ Public Class vientocfe08D_904
 
                 ' B^2 uses the sum b + h against Lzs. It falls toward 0 as the structure grows
                 ' relative to the turbulence scale.
-                delta = 1 / (1 + 0.9 * ((b + h) / Lzs) ^ 0.63)
-                Me.txtres_904.AppendText("Background response factor B^2 = " & Format(delta, "###,###,##0.00"))
+                B2 = 1 / (1 + 0.9 * ((b + h) / Lzs) ^ 0.63)
+                Me.txtres_904.AppendText("Background response factor B^2 = " & Format(B2, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
 
                 If comboterreno_904.SelectedIndex = 0 Then
@@ -612,31 +612,31 @@ Public Class vientocfe08D_904
                 End If
                 ' F'rz is taken at zs and held constant at or below 10 m, the same way Frz is.
                 If zs <= 10 Then
-                    F1p = 0.702 * cup
+                    Frz_ = 0.702 * cup
                 Else
-                    F1p = 0.702 * cup * (zs / 10) ^ alphap
+                    Frz_ = 0.702 * cup * (zs / 10) ^ alphap
                 End If
-                Me.txtres_904.AppendText("Exposure coefficient for mean wind speed F'rz = " & Format(F1p, "###,###,##0.00"))
+                Me.txtres_904.AppendText("Exposure coefficient for mean wind speed F'rz = " & Format(Frz_, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
 
                 ' Converts km/h to m/s by 1000/3600. Example: 150 km/h with FT = 1 and F'rz =
-                ' 0.702 (terrain 2, z ≤ 10 m) gives ≈ 29.25 m/s.
-                V1p = ft * F1p * (1000 / (60 * 60)) * vel_kmhr
+                ' 0.702 (terrain 2, zs ≤ 10 m) gives ≈ 29.25 m/s.
+                VD_ = ft * Frz_ * (1000 / (60 * 60)) * vel_kmhr
                 If gallalia_main.unidades = "MKS" Then
-                    Me.txtres_904.AppendText("Mean wind speed V'D(zs) [km/hr] = " & Format(V1p * (60 * 60 / 1000), "###,###,##0.00"))
+                    Me.txtres_904.AppendText("Mean wind speed V'D(zs) [km/hr] = " & Format(VD_ * (60 * 60 / 1000), "###,###,##0.00"))
                     Me.txtres_904.AppendText(vbCrLf)
                 ElseIf gallalia_main.unidades = "US" Then
-                    Me.txtres_904.AppendText("Mean wind speed V'D(zs) [mph] = " & Format(V1p * 2.23694, "###,###,##0.00"))
+                    Me.txtres_904.AppendText("Mean wind speed V'D(zs) [mph] = " & Format(VD_ * 2.23694, "###,###,##0.00"))
                     Me.txtres_904.AppendText(vbCrLf)
                 ElseIf gallalia_main.unidades = "SI" Then
-                    Me.txtres_904.AppendText("Mean wind speed V'D(zs) [m/s] = " & Format(V1p, "###,###,##0.00"))
+                    Me.txtres_904.AppendText("Mean wind speed V'D(zs) [m/s] = " & Format(VD_, "###,###,##0.00"))
                     Me.txtres_904.AppendText(vbCrLf)
                 Else
                 End If
 
                 ' f1 = 0 gives eta = 0. The Else branch then uses the limit value 1 instead of
                 ' dividing by zero.
-                etah = 4.6 * h * f1 / V1p
+                etah = 4.6 * h * f1 / VD_
                 ' For eta > 0 this is R = 1/eta - (1 - e^(-2 eta)) / (2 eta^2).
                 If etah > 0 Then
                     Rh = 1 / etah - 1 / (2 * etah ^ 2) * (1 - (Math.E ^ (-2 * etah)))
@@ -648,7 +648,7 @@ Public Class vientocfe08D_904
                 Me.txtres_904.AppendText("Aerodynamic admittance function Rh = " & Format(Rh, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
 
-                etab = 4.6 * b * f1 / V1p
+                etab = 4.6 * b * f1 / VD_
                 If etab > 0 Then
                     Rb = 1 / etab - 1 / (2 * etab ^ 2) * (1 - (Math.E ^ (-2 * etab)))
                 Else
@@ -659,23 +659,23 @@ Public Class vientocfe08D_904
                 Me.txtres_904.AppendText("Aerodynamic admittance function Rb = " & Format(Rb, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
 
-                etaL = f1 * Lzs / V1p
+                etaL = f1 * Lzs / VD_
                 ' With f1 = 0, etaL is 0, so SL and R^2 are both 0 and FAD reduces to the
                 ' background part.
-                F = 6.8 * etaL / (1 + 10.2 * etaL) ^ (5 / 3)
-                Me.txtres_904.AppendText("Wind power density SL = " & Format(F, "###,###,##0.00"))
+                SL = 6.8 * etaL / (1 + 10.2 * etaL) ^ (5 / 3)
+                Me.txtres_904.AppendText("Wind power density SL = " & Format(SL, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
 
                 ' This divides by 4 * damping ratio, which is why the damping ratio was required
-                ' to be strictly positive at 1149.
-                RR = Math.PI / (4 * amort) * F * Rh * Rb
+                ' to be strictly positive when the input was read.
+                RR = Math.PI / (4 * amort) * SL * Rh * Rb
                 Me.txtres_904.AppendText("Resonant response factor R^2 = " & Format(RR, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
 
                 ' Here z0 holds f1 scaled by sqrt(R^2 / (B^2 + R^2)) and feeds only the peak
-                ' factor. The same variable is overwritten with the terrain roughness length at
-                ' 1394, so kp must be computed before that block.
-                z0 = f1 * Math.Sqrt(RR / (delta + RR))
+                ' factor. The same variable is overwritten with the terrain roughness length
+                ' below, so kp must be computed before that block.
+                z0 = f1 * Math.Sqrt(RR / (B2 + RR))
                 ' The 0.08 floor keeps the log argument at 48 or more (0.08 * 600), so the log is
                 ' positive and both square roots stay real. At the floor, kp = sqrt(2 ln 48) + 0.6
                 ' / sqrt(2 ln 48) ≈ 2.78 + 0.22 = 3.00.
@@ -709,7 +709,7 @@ Public Class vientocfe08D_904
                     Als = 0.43
                 Else
                 End If
-                ' This uses the terrain zmin set at 1278, not the altitude band. Terrain 2
+                ' This uses the terrain zmin set above, not the altitude band. Terrain 2
                 ' example: zmin = 2 and z0 = 0.05, so Iv = 1 / ln(40) ≈ 0.271.
                 If zs <= zmin Then
                     Iv = 1 / Math.Log(zmin / z0)
@@ -723,8 +723,8 @@ Public Class vientocfe08D_904
                 Me.txtres_904.AppendText(vbCrLf)
 
                 ' FAD = (1 + 2 kp Iv sqrt(B^2 + R^2)) / (1 + 7 Iv). It multiplies the static
-                ' pressure at 1424.
-                FADs = (1 + 2 * kp * Iv * Math.Sqrt(delta + RR)) / (1 + 7 * Iv)
+                ' pressure qz below.
+                FADs = (1 + 2 * kp * Iv * Math.Sqrt(B2 + RR)) / (1 + 7 * Iv)
                 Me.txtres_904.AppendText("Dynamic amplification factor FAD = " & Format(FADs, "###,###,##0.00"))
                 Me.txtres_904.AppendText(vbCrLf)
             Else
@@ -736,7 +736,7 @@ Public Class vientocfe08D_904
             ' qz is always computed in kg/m2; the other unit systems only divide it for display.
             ' Example: G = 0.933, FT = 1, Frz = 1.151, VR = 150 km/h gives 0.0048 * 0.933 *
             ' (172.65)^2 ≈ 133.5 kg/m2, about 1309 Pa or 27.3 lb/ft2.
-            qz = FADs * 0.0048 * GG * (ft * FrzztotalMKS * vel_kmhr) ^ 2
+            qz = FADs * 0.0048 * GG * (ft * Frz * vel_kmhr) ^ 2
 
             If gallalia_main.unidades = "MKS" Then
                 Me.txtres_904.AppendText("Velocity pressure qz [kg/m2] = " & Format(qz, "###,###,##0.00"))
@@ -755,13 +755,13 @@ Public Class vientocfe08D_904
 
             ' Values are stored as formatted text in display units, rounded to two decimals.
             If gallalia_main.unidades = "MKS" Then
-                grid2_904(ii, 0) = Format(zp, "###,###,##0.00")
+                grid2_904(ii, 0) = Format(z, "###,###,##0.00")
                 grid2_904(ii, 1) = Format(qz, "###,###,##0.00")
             ElseIf gallalia_main.unidades = "US" Then
-                grid2_904(ii, 0) = Format(zp / 0.3048, "###,###,##0.00")
+                grid2_904(ii, 0) = Format(z / 0.3048, "###,###,##0.00")
                 grid2_904(ii, 1) = Format(qz / 4.88243, "###,###,##0.00")
             ElseIf gallalia_main.unidades = "SI" Then
-                grid2_904(ii, 0) = Format(zp / 1, "###,###,##0.00")
+                grid2_904(ii, 0) = Format(z / 1, "###,###,##0.00")
                 grid2_904(ii, 1) = Format(qz / 0.101972, "###,###,##0.00")
             Else
             End If
@@ -771,16 +771,16 @@ Public Class vientocfe08D_904
 
         'Gráficas
         Dim i2 As Integer
-        Dim NN2 As Integer
+        Dim npts As Integer
         Dim X2() As Double
         Dim Y2() As Double
 
         ' This equals the segment count. With no segments the arrays below are empty.
-        NN2 = grid2_904.Rows.Count - 2
+        npts = grid2_904.Rows.Count - 2
 
-        ReDim X2(NN2 - 1)
-        ReDim Y2(NN2 - 1)
-        For i2 = 0 To NN2 - 1
+        ReDim X2(npts - 1)
+        ReDim Y2(npts - 1)
+        For i2 = 0 To npts - 1
             ' The chart reads back the formatted grid text, so it plots display units with
             ' two-decimal rounding. X is pressure and Y is height.
             X2(i2) = grid2_904(i2 + 1, 1)
@@ -874,11 +874,11 @@ Public Class vientocfe08D_904
 
         Me.txtres_904.AppendText(grid1_904(0, 0) & ", " & grid1_904(0, 1))
         Me.txtres_904.AppendText(vbCrLf)
-        Dim qq As Integer
-        For qq = 1 To grid1_904.Rows.Count - 2
-            Me.txtres_904.AppendText(grid1_904(qq, 0) & ", " & grid1_904(qq, 1))
+        Dim i As Integer
+        For i = 1 To grid1_904.Rows.Count - 2
+            Me.txtres_904.AppendText(grid1_904(i, 0) & ", " & grid1_904(i, 1))
             Me.txtres_904.AppendText(vbCrLf)
-        Next qq
+        Next i
         Me.txtres_904.AppendText(vbCrLf)
 
         ' This is reached only when every segment and the note were produced.
@@ -888,12 +888,12 @@ Public Class vientocfe08D_904
         Exit Sub
 
         'Errores
-T904:
+errordatos:
         ' This catches conversion failures during input reading.
         MessageBox.Show("Data entry error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Exit Sub
-' This catches any failure after 1158; results stay Not available.
-T07cfe8:
+' This catches any failure after the input is read; results stay Not available.
+errorprograma:
         MessageBox.Show("Program error, please report!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Exit Sub
     End Sub
@@ -913,17 +913,17 @@ T07cfe8:
     End Sub
 
     Private Sub Btnadd_904_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnadd_904.Click
-        On Error GoTo T868
+        On Error GoTo errordatos
 
-        Dim vv As Double
+        Dim z As Double
 
         If txtz_904.Text = "" Then
             txtz_904.BackColor = Color.Red
             Exit Sub
         End If
 
-        vv = txtz_904.Text
-        If vv < 0 Then
+        z = txtz_904.Text
+        If z < 0 Then
             txtz_904.BackColor = Color.GreenYellow
             Exit Sub
         End If
@@ -931,7 +931,7 @@ T07cfe8:
         ' The new height fills the blank trailing row, and a new blank row is added after it. Zero
         ' is accepted; negative values are not.
         grid1_904(n1_904, 0) = n1_904
-        grid1_904(n1_904, 1) = vv
+        grid1_904(n1_904, 1) = z
 
         n1_904 = n1_904 + 1
         selectrow1_904 = n1_904
@@ -940,7 +940,7 @@ T07cfe8:
         txtz_904.Focus()
         Exit Sub
 
-T868:
+errordatos:
         MessageBox.Show("Data entry error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
@@ -967,7 +967,7 @@ T868:
             ' message below.
             For i = 1 To grid1_904.Rows.Count - 2
                 If i = selectrow1_904 Then
-                    GoTo J1
+                    GoTo hay
                 Else
 
                 End If
@@ -976,8 +976,8 @@ T868:
             Exit Sub
 
 ' Shifts the heights below the selected row up by one. Column 0 numbering stays 1 to n, and the
-' last data row's number is cleared at 1651.
-J1:         grid1_904(i, 1) = ""
+' last data row's number is cleared after the loop.
+hay:         grid1_904(i, 1) = ""
             a = i
             ii = i
             For i = 1 To (grid1_904.Rows.Count - 2 - ii)
@@ -1006,17 +1006,17 @@ J1:         grid1_904(i, 1) = ""
     End Sub
 
     Private Sub Btnedit_904_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnedit_904.Click
-        On Error GoTo T857
+        On Error GoTo errordatos
 
-        Dim vv As Double
+        Dim z As Double
 
         If txtz_904.Text = "" Then
             txtz_904.BackColor = Color.Red
             Exit Sub
         End If
 
-        vv = txtz_904.Text
-        If vv < 0 Then
+        z = txtz_904.Text
+        If z < 0 Then
             txtz_904.BackColor = Color.GreenYellow
             Exit Sub
         End If
@@ -1028,11 +1028,11 @@ J1:         grid1_904(i, 1) = ""
 
         End If
 
-        grid1_904(selectrow1_904, 1) = vv
+        grid1_904(selectrow1_904, 1) = z
         txtz_904.Text = ""
         txtz_904.Focus()
         Exit Sub
-T857:
+errordatos:
         MessageBox.Show("Data entry error!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
@@ -1257,36 +1257,36 @@ T857:
 
     Private Sub Btnsave_904_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave_904.Click
         Dim path As String
-        Dim opcion1 As New SaveFileDialog()
+        Dim sfd As New SaveFileDialog()
 
-        opcion1.Title = "Gallalia " & gallalia_main.version & " - Save file"
-        opcion1.Filter = ("Text files (*.txt)|*.txt|All files (*.*)|*.*")
-        opcion1.OverwritePrompt = True
-        opcion1.CheckFileExists = False
-        If opcion1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            path = opcion1.FileName
+        sfd.Title = "Gallalia " & gallalia_main.version & " - Save file"
+        sfd.Filter = ("Text files (*.txt)|*.txt|All files (*.*)|*.*")
+        sfd.OverwritePrompt = True
+        sfd.CheckFileExists = False
+        If sfd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            path = sfd.FileName
         Else
             Exit Sub
         End If
 
         ' The handler is set after the dialog, so cancelling is not reported as an error.
-        On Error GoTo T8145
+        On Error GoTo errorarchivos
 
         Dim objWriter As New System.IO.StreamWriter(path)
         Dim linea As String = ""
-        Dim q7 As Integer
-        For q7 = 1 To grid2_904.Rows.Count - 2
+        Dim i As Integer
+        For i = 1 To grid2_904.Rows.Count - 2
             ' Writes one line per segment with height and pressure separated by two spaces, as
             ' shown in grid2.
-            linea = linea & grid2_904(q7, 0) & "  " & grid2_904(q7, 1) & ControlChars.NewLine
-        Next q7
+            linea = linea & grid2_904(i, 0) & "  " & grid2_904(i, 1) & ControlChars.NewLine
+        Next i
         objWriter.Write(linea)
         objWriter.Close()
 
         MessageBox.Show("File successfully saved!", "Gallalia " & gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Exit Sub
-T8145:
+errorarchivos:
         ' Closes the writer if it was opened, whatever its last flush does.
         On Error GoTo -1
         On Error Resume Next

@@ -154,10 +154,10 @@ Public Class vientontc17D_909
         Dim terreno As String, rugosidad As String, z As Double
         Dim kz As Double, zmin As Double, alpha As Double
         Dim Fa As Double, FTR As Double, eps As Double
-        Dim Lzs As Double, B2 As Double, F_ As Double, Fa_ As Double
-        Dim VD_ As Double, ztemp_ As Double, eh As Double, ebeta As Double
-        Dim N As Double, SL As Double, eta_ As Double, S2 As Double
-        Dim g As Double, cz As Double, zbar As Double, Izs As Double
+        Dim Lzs As Double, B2 As Double, FTR_ As Double, Fa_ As Double
+        Dim VD_ As Double, etared As Double, Rh As Double, Rb As Double
+        Dim N As Double, SL As Double, eta_ As Double, RR As Double
+        Dim g As Double, cz As Double, nu As Double, Izs As Double
         Dim Gd As Double, qz As Double
 
         txtres_909.Text = ""
@@ -208,10 +208,10 @@ Public Class vientontc17D_909
 
         RibbonLabel1.Text = "Results: Not available"
 
-        ' A CDbl failure on any text box below jumps to notamalrdat. Each check marks the field
+        ' A CDbl failure on any text box below jumps to errordatos. Each check marks the field
         ' red when it is empty and GreenYellow when its value is out of range, switches to the
         ' Parameters tab and stops.
-        On Error GoTo notamalrdat
+        On Error GoTo errordatos
 
         If combogrupo_909.SelectedIndex = 0 Then
             group = "A"
@@ -418,7 +418,7 @@ Public Class vientontc17D_909
                 amort = CDbl(txtamort_909.Text)
             End If
 
-            ' Damping has to be strictly positive because S2 divides by 4 * amort. The other
+            ' Damping has to be strictly positive because RR divides by 4 * amort. The other
             ' dynamic inputs only reject negative values.
             If amort > 0 Then
             Else
@@ -465,11 +465,11 @@ Public Class vientontc17D_909
         For i = 1 To grid1_909.Rows.Count - 2
 
             If gallalia_main.unidades = "MKS" Then
-                txtres_909.AppendText("--- S E G M E N T " & CStr(i) & ", z [m] = " & grid1_909(i, 1) & " ---")
+                txtres_909.AppendText("--- S E G M E N T " & i & ", z [m] = " & grid1_909(i, 1) & " ---")
             ElseIf gallalia_main.unidades = "US" Then
-                txtres_909.AppendText("--- S E G M E N T " & CStr(i) & ", z [ft] = " & grid1_909(i, 1) & " ---")
+                txtres_909.AppendText("--- S E G M E N T " & i & ", z [ft] = " & grid1_909(i, 1) & " ---")
             ElseIf gallalia_main.unidades = "SI" Then
-                txtres_909.AppendText("--- S E G M E N T " & CStr(i) & ", z [m] = " & grid1_909(i, 1) & " ---")
+                txtres_909.AppendText("--- S E G M E N T " & i & ", z [m] = " & grid1_909(i, 1) & " ---")
             Else
             End If
 
@@ -689,63 +689,63 @@ Public Class vientontc17D_909
 
                 If comboterreno_909.SelectedIndex = 0 Then
                     If comborugosidad_909.SelectedIndex = 0 Then
-                        F_ = 1
+                        FTR_ = 1
                     ElseIf comborugosidad_909.SelectedIndex = 1 Then
-                        F_ = 0.8
+                        FTR_ = 0.8
                     ElseIf comborugosidad_909.SelectedIndex = 2 Then
-                        F_ = 0.62
+                        FTR_ = 0.62
                     ElseIf comborugosidad_909.SelectedIndex = 3 Then
-                        F_ = 0.44
+                        FTR_ = 0.44
                     Else
                     End If
                 ElseIf comboterreno_909.SelectedIndex = 1 Then
                     If comborugosidad_909.SelectedIndex = 0 Then
-                        F_ = 1
+                        FTR_ = 1
                     ElseIf comborugosidad_909.SelectedIndex = 1 Then
-                        F_ = 0.9
+                        FTR_ = 0.9
                     ElseIf comborugosidad_909.SelectedIndex = 2 Then
-                        F_ = 0.7
+                        FTR_ = 0.7
                     ElseIf comborugosidad_909.SelectedIndex = 3 Then
-                        F_ = 0.5
+                        FTR_ = 0.5
                     Else
                     End If
                 ElseIf comboterreno_909.SelectedIndex = 2 Then
                     If comborugosidad_909.SelectedIndex = 0 Then
-                        F_ = 1
+                        FTR_ = 1
                     ElseIf comborugosidad_909.SelectedIndex = 1 Then
-                        F_ = 1
+                        FTR_ = 1
                     ElseIf comborugosidad_909.SelectedIndex = 2 Then
-                        F_ = 0.77
+                        FTR_ = 0.77
                     ElseIf comborugosidad_909.SelectedIndex = 3 Then
-                        F_ = 0.55
+                        FTR_ = 0.55
                     Else
                     End If
                 ElseIf comboterreno_909.SelectedIndex = 3 Then
                     If comborugosidad_909.SelectedIndex = 0 Then
-                        F_ = 1
+                        FTR_ = 1
                     ElseIf comborugosidad_909.SelectedIndex = 1 Then
-                        F_ = 1.1
+                        FTR_ = 1.1
                     ElseIf comborugosidad_909.SelectedIndex = 2 Then
-                        F_ = 0.85
+                        FTR_ = 0.85
                     ElseIf comborugosidad_909.SelectedIndex = 3 Then
-                        F_ = 0.6
+                        FTR_ = 0.6
                     Else
                     End If
                 ElseIf comboterreno_909.SelectedIndex = 4 Then
                     If comborugosidad_909.SelectedIndex = 0 Then
-                        F_ = 1
+                        FTR_ = 1
                     ElseIf comborugosidad_909.SelectedIndex = 1 Then
-                        F_ = 1.2
+                        FTR_ = 1.2
                     ElseIf comborugosidad_909.SelectedIndex = 2 Then
-                        F_ = 0.92
+                        FTR_ = 0.92
                     ElseIf comborugosidad_909.SelectedIndex = 3 Then
-                        F_ = 0.66
+                        FTR_ = 0.66
                     Else
                     End If
                 Else
                 End If
 
-                txtres_909.AppendText("Topography / Roughness factor for mean wind speed F'TR = " & Format(F_, "###,###,##0.00"))
+                txtres_909.AppendText("Topography / Roughness factor for mean wind speed F'TR = " & Format(FTR_, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
 
                 ' eta_ is used both for F'α and for Izs below.
@@ -776,7 +776,7 @@ Public Class vientontc17D_909
                 'Sección 3.2.8
                 '============================================================================
 
-                VD_ = F_ * Fa_ * v_ref
+                VD_ = FTR_ * Fa_ * v_ref
 
                 ' VD_ is in m/s, the product of F'TR, F'α and v_ref. It divides the reduced
                 ' frequencies and N below.
@@ -795,35 +795,35 @@ Public Class vientontc17D_909
                 ' Reduced frequency over the height. The admittance 1/η - (1 - e^(-2η)) / (2η²)
                 ' tends to 1 as η goes to 0. The branch for η not above 0 uses that limit, which
                 ' also avoids dividing by zero when f1 or h is 0.
-                ztemp_ = 4.6 * h * f1 / VD_
+                etared = 4.6 * h * f1 / VD_
 
-                If ztemp_ > 0 Then
-                    eh = ((1 / ztemp_) - ((1 / (2 * (ztemp_) ^ 2)) * (1 - Math.E ^ (-2 * ztemp_))))
+                If etared > 0 Then
+                    Rh = ((1 / etared) - ((1 / (2 * (etared) ^ 2)) * (1 - Math.E ^ (-2 * etared))))
                 Else
-                    eh = 1
+                    Rh = 1
                 End If
 
-                txtres_909.AppendText("Reduced frequency ηh = " & Format(ztemp_, "###,###,##0.00"))
+                txtres_909.AppendText("Reduced frequency ηh = " & Format(etared, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
-                txtres_909.AppendText("Aerodynamic admittance function Rh = " & Format(eh, "###,###,##0.00"))
+                txtres_909.AppendText("Aerodynamic admittance function Rh = " & Format(Rh, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
 
                 '=========================================================================
                 'Admitancia aerodinámica
                 '=========================================================================
 
-                ztemp_ = 4.6 * b * f1 / VD_
+                etared = 4.6 * b * f1 / VD_
 
                 ' Same admittance as Rh, using the width b instead of h.
-                If ztemp_ > 0 Then
-                    ebeta = ((1 / ztemp_) - ((1 / (2 * (ztemp_) ^ 2)) * (1 - Math.E ^ (-2 * ztemp_))))
+                If etared > 0 Then
+                    Rb = ((1 / etared) - ((1 / (2 * (etared) ^ 2)) * (1 - Math.E ^ (-2 * etared))))
                 Else
-                    ebeta = 1
+                    Rb = 1
                 End If
 
-                txtres_909.AppendText("Reduced frequency ηb = " & Format(ztemp_, "###,###,##0.00"))
+                txtres_909.AppendText("Reduced frequency ηb = " & Format(etared, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
-                txtres_909.AppendText("Aerodynamic admittance function Rb = " & Format(ebeta, "###,###,##0.00"))
+                txtres_909.AppendText("Aerodynamic admittance function Rb = " & Format(Rb, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
 
                 '=========================================================================
@@ -843,21 +843,21 @@ Public Class vientontc17D_909
                 'Función de respuesta en resonancia
                 '=========================================================================
 
-                S2 = Math.PI / (4 * amort) * SL * eh * ebeta
+                RR = Math.PI / (4 * amort) * SL * Rh * Rb
 
-                ' S2 is π / (4 ζ) * SL * Rh * Rb, the resonant part that is added to B2 in G.
-                txtres_909.AppendText("Resonant response factor R^2 = " & Format(S2, "###,###,##0.00"))
+                ' RR is π / (4 ζ) * SL * Rh * Rb, the resonant part that is added to B2 in G.
+                txtres_909.AppendText("Resonant response factor R^2 = " & Format(RR, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
                 '============================================================================
                 'Tabla 3.10 Valores de los factores g, kz y Izs (ver imagen)
                 '============================================================================
 
-                zbar = f1 * Math.Sqrt(S2 / (B2 + S2))
+                nu = f1 * Math.Sqrt(RR / (B2 + RR))
 
-                ' zbar is the expected frequency f1 * sqrt(S2 / (B2 + S2)). Example: zbar = 0.5 Hz
+                ' nu is the expected frequency f1 * sqrt(RR / (B2 + RR)). Example: nu = 0.5 Hz
                 ' gives ln 300 = 5.70, so g = 3.38 + 0.18 = 3.56. Any result below 3, or NaN when
-                ' 600 * zbar is below 1, is raised to 3.
-                g = Math.Sqrt(2 * Math.Log(600 * zbar)) + 0.6 / Math.Sqrt(2 * Math.Log(600 * zbar))
+                ' 600 * nu is below 1, is raised to 3.
+                g = Math.Sqrt(2 * Math.Log(600 * nu)) + 0.6 / Math.Sqrt(2 * Math.Log(600 * nu))
 
                 If g < 3 Or Double.IsNaN(g) Then
                     g = 3
@@ -896,10 +896,10 @@ Public Class vientontc17D_909
                 'Factor de efectos dinámicos
                 '=========================================================================
 
-                Gd = (1 + 2 * g * Izs * Math.Sqrt(B2 + S2)) / (1 + 7 * Izs)
+                Gd = (1 + 2 * g * Izs * Math.Sqrt(B2 + RR)) / (1 + 7 * Izs)
 
-                ' G = (1 + 2 g Izs sqrt(B2 + S2)) / (1 + 7 Izs). Example: g = 3, Izs = 0.124 and
-                ' B2 + S2 = 1 give 1.744 / 1.868 = 0.93.
+                ' G = (1 + 2 g Izs sqrt(B2 + RR)) / (1 + 7 Izs). Example: g = 3, Izs = 0.124 and
+                ' B2 + RR = 1 give 1.744 / 1.868 = 0.93.
                 txtres_909.AppendText("Dynamic effects factor G = " & Format(Gd, "###,###,##0.00"))
                 txtres_909.AppendText(vbCrLf)
 
@@ -1055,7 +1055,7 @@ Public Class vientontc17D_909
         RibbonLabel1.Text = "Results: Available"
 
         Exit Sub
-notamalrdat:
+errordatos:
         MessageBox.Show("Data entry error!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Exit Sub
 mensaje:
@@ -1083,7 +1083,7 @@ mensaje:
     Private Sub Btnadd_909_Click(sender As System.Object, e As System.EventArgs) Handles btnadd_909.Click
 
         Dim z As Double
-        On Error GoTo notamalrdat
+        On Error GoTo errordatos
 
         If txtz_909.Text = "" Then
             txtz_909.BackColor = Color.Red
@@ -1111,7 +1111,7 @@ mensaje:
         txtz_909.Focus()
         Exit Sub
 
-notamalrdat:
+errordatos:
 
         MessageBox.Show("Data entry error!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
@@ -1121,7 +1121,7 @@ notamalrdat:
 
         Dim i As Integer, k As Integer
 
-        Dim ii As Integer, xx As Integer
+        Dim ii As Integer
 
         ' With no rows filled there is nothing to delete.
         If n1_909 = 1 Then
@@ -1136,23 +1136,22 @@ notamalrdat:
             grid1_909(n1_909 - 1, 0) = ""
             grid1_909(n1_909 - 1, 1) = ""
         Else
-            ' The jump to mensaje happens only when selectrow1_909 is a filled row. Any other
+            ' The jump to hay happens only when selectrow1_909 is a filled row. Any other
             ' value reports that the row does not exist.
             For i = 1 To grid1_909.Rows.Count - 2
-                If i = selectrow1_909 Then GoTo mensaje Else
+                If i = selectrow1_909 Then GoTo hay Else
             Next
 
             MessageBox.Show("Case does not exists!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
-mensaje:
+hay:
             grid1_909(i, 1) = ""
 
             ii = i
-            xx = i
             ' Shifts the heights below the deleted row up by one. Column 0 is not shifted;
             ' clearing the last filled row keeps the numbers 1..n continuous.
-            For k = 1 To grid1_909.Rows.Count - 2 - xx
-                Me.grid1_909(ii, 1) = Me.grid1_909(xx + k, 1)
+            For k = 1 To grid1_909.Rows.Count - 2 - i
+                Me.grid1_909(ii, 1) = Me.grid1_909(i + k, 1)
                 ii += 1
             Next
             grid1_909(ii, 0) = ""
@@ -1178,7 +1177,7 @@ mensaje:
     Private Sub Btnedit_909_Click(sender As System.Object, e As System.EventArgs) Handles btnedit_909.Click
 
         Dim z As Double
-        On Error GoTo notamalrdat
+        On Error GoTo errordatos
 
         If txtz_909.Text = "" Then
             txtz_909.BackColor = Color.Red
@@ -1202,7 +1201,7 @@ mensaje:
             txtz_909.Focus()
 
             Exit Sub
-notamalrdat:
+errordatos:
 
             MessageBox.Show("Data entry error!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
@@ -1425,15 +1424,15 @@ notamalrdat:
 
     Private Sub Btnsave_909_Click(sender As System.Object, e As System.EventArgs) Handles btnsave_909.Click
 
-        Dim ss As SaveFileDialog = New SaveFileDialog()
+        Dim sfd As SaveFileDialog = New SaveFileDialog()
         Dim i As Integer
-        Dim f As String
-        ss.Title = "Gallalia " & gallalia_main.version & " - Save file"
-        ss.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
-        ss.OverwritePrompt = True
-        ss.CheckFileExists = False
-        If ss.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            f = ss.FileName
+        Dim direc As String
+        sfd.Title = "Gallalia " & gallalia_main.version & " - Save file"
+        sfd.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
+        sfd.OverwritePrompt = True
+        sfd.CheckFileExists = False
+        If sfd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            direc = sfd.FileName
         Else
             Exit Sub
         End If
@@ -1441,7 +1440,7 @@ notamalrdat:
         ' Set after the dialog, so cancelling the dialog exits without a message.
         On Error GoTo errorarchivos
 
-        Dim l As StreamWriter = New StreamWriter(f)
+        Dim sw As StreamWriter = New StreamWriter(direc)
 
         Dim texto As String = ""
 
@@ -1451,9 +1450,9 @@ notamalrdat:
             texto = texto & grid2_909(i, 0) & "  " & grid2_909(i, 1) & vbCrLf
         Next
 
-        l.Write(texto)
+        sw.Write(texto)
 
-        l.Close()
+        sw.Close()
 
 
         MessageBox.Show("File successfully saved!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -1464,7 +1463,7 @@ errorarchivos:
         ' Closes the writer if it was opened, whatever its last flush does.
         On Error GoTo -1
         On Error Resume Next
-        l.Close()
+        sw.Close()
         MessageBox.Show("File error!", "Gallalia " + gallalia_main.version, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
