@@ -251,8 +251,8 @@ Public Class espectroscfe15D_905
             Exit Sub
         End If
 
-        ' acdcheck = 1 switches on degrading behaviour, which also requires a positive soil period Ts,
-        ' as t / Ts sets the Acd factor.
+        ' acdcheck = 1 switches on degrading behaviour, which also requires a positive soil period
+        ' Ts, as t / Ts sets the Acd factor.
         If check2_905.Checked = True Then
             acdcheck = 1
             If txtts_905.Text = "" Then

@@ -186,8 +186,8 @@ Public Class espectrosntc17D_908
 
         Dim amortcheck_908 As Integer
         Dim amorti_908, ts_908 As Double
-        ' Damping and Ts are read only when check2 is on. Otherwise amortcheck_908 is 0 and both stay at
-        ' 0.
+        ' Damping and Ts are read only when check2 is on. Otherwise amortcheck_908 is 0 and both
+        ' stay at 0.
         If check2_908.Checked = True Then
             amortcheck_908 = 1
             If txtamort_908.Text = "" Then

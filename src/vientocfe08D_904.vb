@@ -554,8 +554,8 @@ Public Class vientocfe08D_904
                 If comboterreno_904.SelectedIndex = 0 Then
                     ' zmin is overwritten here with the terrain minimum height. This is safe
                     ' because the altitude band value was already used above and is reassigned
-                    ' at the top of the next segment. Moving the pressure step after this block would
-                    ' break it.
+                    ' at the top of the next segment. Moving the pressure step after this block
+                    ' would break it.
                     zmin = 1
                     al = 0.44
                 ElseIf comboterreno_904.SelectedIndex = 1 Then

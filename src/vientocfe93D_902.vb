@@ -589,8 +589,8 @@ Public Class vientocfe93D_902
                 End If
                 'gust factor g
                 If altura_902 <= 10 Then
-                    ' The exponent is negative, so g falls with height and is held at gcoef_902 from zb
-                    ' upward.
+                    ' The exponent is negative, so g falls with height and is held at gcoef_902
+                    ' from zb upward.
                     gz_902 = gcoef_902 * (10 / zb_902) ^ (gexp_902)
                 ElseIf altura_902 < zb_902 Then
                     gz_902 = gcoef_902 * (altura_902 / zb_902) ^ (gexp_902)
